@@ -1,0 +1,63 @@
+Imports System.Data.SQLite
+Public Class SqlSchema
+    Private DataPath = "./Data/"
+    Dim objSQL
+    Dim SpcMyTables As New Dictionary(Of String, Object) From {
+    }
+    Public SchemaRS As Boolean = False
+    Sub New(ByVal sqliteConn)
+        objSQL = sqliteConn
+        init()
+    End Sub
+    Private Function init()
+        SpcMyTables("myconfig") = 1
+        SpcMyTables("post_a1") = 1
+        SpcMyTables("post_a2") = 1
+        Run()
+        Return ""
+    End Function
+    Private Function Run()
+        ''构建不存在的数据表
+        Dim CloneSpcMyTables As New Dictionary(Of String, Object) From {
+        }
+        Dim HaveOtherTable = 0
+        Dim Result
+        For Each key As Object In SpcMyTables
+            If objSQL.IsTableExist(key.key) = 0 Then
+                ' Each table's script file is named after the table, with no extension.
+                Dim ReadAllText = My.Computer.FileSystem.ReadAllText(DataPath & key.key)
+                Dim value = Split(ReadAllText, ";")
+                For Each item As Object In value
+                    Result = objSQL.query_SQL(item, "", MsgBoxResult.No)
+                    ' The first failed statement ends the run with SchemaRS False, skipping later
+                    ' tables and the shared script.
+                    If Result = False Then
+                        SchemaRS = False
+                        Return ""
+                    End If
+                Next
+                HaveOtherTable = 1
+            End If
+        Next
+        ' The shared script runs on every start, whether or not a table was created above.
+        HaveOtherTable = 1
+        If HaveOtherTable > 0 Then
+            Dim ReadAllText = My.Computer.FileSystem.ReadAllText(DataPath & "other")
+            Dim value = Split(ReadAllText, ";")
+            For Each item As Object In value
+                ' Splitting on semicolons leaves an empty piece after the last statement; it is
+                ' skipped.
+                If item <> "" Then
+                    Result = objSQL.query_SQL(item, "", MsgBoxResult.No)
+                    If Result = False Then
+                        SchemaRS = False
+                        Return ""
+                    End If
+                End If
+
+            Next
+            SchemaRS = True
+        End If
+        Return ""
+    End Function
+End Class
