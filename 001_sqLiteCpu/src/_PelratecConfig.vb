@@ -49,7 +49,7 @@ Public Class _PelratecConfig 'LOCALDB 設定檔
 
         RetObj = PelratecUtil.SetLang("get", SETLANG)
 
-        SET_LANGV = Val("LANG")
+        SET_LANGV = Val(RetObj("LANG"))
 
         TmpTo_config("LANG", SET_LANGV)
 

@@ -1,4 +1,4 @@
-Module Module1
+Public Module Module1
     Public Function myMsgbox(ByVal msg)
         Dim CallerSF = Environment.StackTrace.Split(vbCrLf)
         Dim msgbox_str As Object = "呼叫處:" & CallerSF(3)
