@@ -295,7 +295,7 @@ Public Function MyDraw(ByVal obj As Object, ByVal e As System.Drawing.Printing.P
     end if
     Return ""
 End Function
-Public Function MyCloseDataGridViewSort(ByVal DGVobj As DataGridView, ByVal SetInfo)
+Public Function MyCloseDataGridViewSort(ByVal DGVobj As DataGridView, ByVal SetInfo As Object)
     DGVobj.AlternatingRowsDefaultCellStyle.BackColor = Color.AliceBlue
     Dim c, sortenable
     c = DGVobj.Columns.Count
