@@ -13,7 +13,7 @@ runner="$(dotnet nuget locals global-packages --list | sed 's/^global-packages: 
 cd tests/bin/Debug/net48
 rm -f Data/myhouse.db
 status=0
-MONO_IOMAP=all mono "$runner" Tests.dll -noshadow -parallel none | tee ../../../test.log || status=$?
+MONO_IOMAP=all mono "$runner" Tests.dll -noshadow -parallel none | tee ../../test.log || status=$?
 # The plain closing line, from xunit's summary.
-awk '/Total:/ { gsub(",", ""); print $3 - $5 - $7 - $9 " passed, " $5 + $7 " failed" }' ../../../test.log
+awk '/Total:/ { gsub(",", ""); print $3 - $5 - $7 - $9 " passed, " $5 + $7 " failed" }' ../../test.log
 exit $status
