@@ -58,6 +58,7 @@ Public Class Form_cust_mdi
             Dim dgv_row = Form_cust.DataGridView_cust.DataSource.Rows(now_row_index)
 
             ct_sn = dgv_row("ct_sn")
+            Button_del.Visible = True
 
             If ct_sn < 0 Then
                 MsgBox(_LANGDATA.Item("DEFAULTDATA0MSG")) '"預設資料不得編輯"
@@ -97,7 +98,7 @@ Public Class Form_cust_mdi
     ''' <summary>
     ''' 選擇縣市後更新區域
     ''' </summary>
-    Private Sub ComboBox_a1_TextChanged(sender As Object, e As EventArgs) Handles ComboBox_a1.TextChanged
+    Private Sub ComboBox_a1_TextChanged(sender As Object, e As EventArgs) Handles ComboBox_a1.TextChanged, ComboBox_a1.SelectedIndexChanged
         ' An empty city leaves the district list as it is.
         If ComboBox_a1.Text <> "" Then
             SetPostA2(ComboBox_a2, ComboBox_a1.Text, "")

@@ -47,6 +47,7 @@ Public Class Form_house_mdi
             Dim rows = Form_house.DataGridView_house.DataSource.Rows(idx)
 
             he_sn = rows("he_sn")
+            Button_del.Visible = True
 
             ' A negative he_sn marks default data, which this form refuses to edit.
             If he_sn < 0 Then
@@ -80,7 +81,7 @@ Public Class Form_house_mdi
         SetCust(ComboBox_ct_sn, ct_sn, "set_spc")
     End Sub
 
-    Private Sub ComboBox_a1_TextChanged(sender As Object, e As EventArgs) Handles ComboBox_a1.TextChanged
+    Private Sub ComboBox_a1_TextChanged(sender As Object, e As EventArgs) Handles ComboBox_a1.TextChanged, ComboBox_a1.SelectedIndexChanged
         ' With no city, the area list is left as it is.
         If ComboBox_a1.Text <> "" Then
             SetPostA2(ComboBox_a2, ComboBox_a1.Text, "")

@@ -47,6 +47,7 @@ End Function
 Public Function SetPostA1(ByVal A1Obj, ByVal DefData)
     Dim i As Object, Afirst As Object = Nothing
     For i = 1 To Module1.PostA1.Length - 1
+        If Module1.PostA1(i) Is Nothing Then Exit For
         A1Obj.Items.Add(Module1.PostA1(i))
         If Afirst Is Nothing Then
             Afirst = Module1.PostA1(i)
