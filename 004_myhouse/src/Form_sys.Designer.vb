@@ -112,7 +112,6 @@ Partial Class Form_sys
         'RadioButton_en
         '
         Me.RadioButton_en.AutoSize = True
-        Me.RadioButton_en.Enabled = False
         Me.RadioButton_en.Location = New System.Drawing.Point(372, 27)
         Me.RadioButton_en.Margin = New System.Windows.Forms.Padding(4)
         Me.RadioButton_en.Name = "RadioButton_en"
@@ -125,7 +124,6 @@ Partial Class Form_sys
         'RadioButton_cn
         '
         Me.RadioButton_cn.AutoSize = True
-        Me.RadioButton_cn.Enabled = False
         Me.RadioButton_cn.Location = New System.Drawing.Point(266, 25)
         Me.RadioButton_cn.Margin = New System.Windows.Forms.Padding(4)
         Me.RadioButton_cn.Name = "RadioButton_cn"
@@ -170,7 +168,6 @@ Partial Class Form_sys
         Me.GroupBox1.TabIndex = 18
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "GroupBox1"
-        Me.GroupBox1.Visible = False
         '
         'Form_sys
         '

@@ -48,7 +48,6 @@ Public Class main_win
 
         '選單項目 -> 開啟的視窗
         Forms_info(Menu_sys_set.Name) = Function() Form_sys
-        Forms_info(Menu_sys_db.Name) = Function() Form_config
         Forms_info(Menu_memb.Name) = Function() Form_member
         Forms_info(Menu_cust.Name) = Function() Form_cust
         Forms_info(Menu_goods_list.Name) = Function() Form_goods
@@ -60,6 +59,9 @@ Public Class main_win
         chkUsbKey()
         If _USB_KEY_FLAG = 1 Then _Beta = 0
 
+        For Each child In MdiChildren
+            child.Close()
+        Next
         Form_login.Show()
     End Sub
 
@@ -78,8 +80,18 @@ Public Class main_win
         Return ""
     End Function
 
-    Private Sub Menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_sys_set.Click, Menu_sys_db.Click, Menu_memb.Click, Menu_cust.Click, Menu_goods_list.Click, Menu_goods_cat.Click, Menu_house.Click, Menu_sms.Click
+    Private Sub Menu_sys_db_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_sys_db.Click
+        Form_config.ShowDialog()
+    End Sub
+
+    '畫面都是最大化無邊框的子視窗, 一次只開一個
+    Private Sub Menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_sys_set.Click, Menu_memb.Click, Menu_cust.Click, Menu_goods_list.Click, Menu_goods_cat.Click, Menu_house.Click, Menu_sms.Click
         Dim f As Form = Forms_info(sender.Name).Invoke()
+        For Each child In MdiChildren
+            If child IsNot f Then child.Close()
+        Next
+        ' Parent set before Show: under Mono, setting it in the form's Load makes Load run twice.
+        f.MdiParent = Me
         f.Show()
         f.Activate()
     End Sub
