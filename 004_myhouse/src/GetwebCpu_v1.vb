@@ -21,6 +21,7 @@ Public Class GetWebCpu_v1
             encode = System.Text.Encoding.GetEncoding(myencode)
             Dim sr As New IO.StreamReader(ReceiveStream, encode)
             Dim cont As Object = sr.ReadToEnd
+            sr.Close()
             Return cont
         Catch ex As Exception
             Return "Err"
