@@ -100,7 +100,6 @@ Partial Class Form_goods
         Me.Button2.TabIndex = 42
         Me.Button2.Text = "列印"
         Me.Button2.UseVisualStyleBackColor = True
-        Me.Button2.Visible = False
         '
         'Button1
         '
