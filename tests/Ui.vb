@@ -1,0 +1,134 @@
+Imports System.Reflection
+Imports System.Threading
+Imports my_house
+Imports my_house.My
+
+''' <summary>
+''' Test helpers: the program started once on its own thread as `mono myhouse.exe` starts it (its
+''' default instances live per thread, so every form is used there), message boxes answered and
+''' recorded, the stand-in web host.
+''' </summary>
+Public Module Ui
+    Private host As Form
+    ''' <summary>Texts of the message boxes and dialogs closed since the last Clear.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>How the next message boxes are answered (Yes, No or OK).</summary>
+    Public Answer As DialogResult = DialogResult.OK
+    Public Const WebPort = 8766
+    Private web As Process, started As Boolean
+
+    ''' <summary>My.Application's Run (splash, then main_win, whose Load opens the database and
+    ''' shows the login) on a thread of its own; waits for the main window.</summary>
+    Private Sub StartProgram()
+        Dim t As New Thread(Sub() MyProject.Application.Run(New String() {}))
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        Do Until host IsNot Nothing AndAlso host.Visible AndAlso Windows.Forms.Application.OpenForms.OfType(Of Form_login).Any()
+            Thread.Sleep(100)
+            host = Windows.Forms.Application.OpenForms.OfType(Of main_win).FirstOrDefault()
+        Loop
+        host.Invoke(Sub()
+                        Dim watch As New Windows.Forms.Timer With {.Interval = 50}
+                        AddHandler watch.Tick, AddressOf CloseBoxes
+                        watch.Start()
+                    End Sub)
+    End Sub
+
+    ''' <summary>Runs action on the program's thread; its exception is thrown here.</summary>
+    Public Sub Run(ByVal action As Action)
+        If host Is Nothing Then StartProgram()
+        Dim err As Exception = Nothing
+        host.Invoke(Sub()
+                        Try
+                            action()
+                        Catch ex As Exception
+                            err = ex
+                        End Try
+                    End Sub)
+        If err IsNot Nothing Then Throw New Exception(err.Message, err)
+    End Sub
+
+    ''' <summary>Runs action on the program's thread and returns the messages it showed.</summary>
+    Public Function Shown(ByVal action As Action, Optional ByVal reply As DialogResult = DialogResult.OK) As List(Of String)
+        Messages.Clear()
+        Answer = reply
+        Run(action)
+        Return New List(Of String)(Messages)
+    End Function
+
+    Private Sub CloseBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In New List(Of Form)(Windows.Forms.Application.OpenForms.Cast(Of Form))
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                f.DialogResult = Answer
+            ElseIf TypeOf f Is Dialog1 OrElse TypeOf f Is JalneBex.FormNews Then
+                Messages.Add(f.Controls.Cast(Of Control).First(Function(c) TypeOf c IsNot Button).Text)
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The stand-in web host on WebPort, serving the files in folder; the program's
+    ''' web calls go through it as their proxy.</summary>
+    Public Sub StartWebHost(ByVal folder As String)
+        If web IsNot Nothing Then web.Kill()
+        web = Process.Start(New ProcessStartInfo("mono", "WebHost.exe " & WebPort & " """ & folder & """") With {.UseShellExecute = False})
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & WebPort)
+        For i = 1 To 50
+            Try
+                Using c As New Net.Sockets.TcpClient("127.0.0.1", WebPort)
+                End Using
+                Return
+            Catch ex As Net.Sockets.SocketException
+                Thread.Sleep(100)
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>Logs in once as the default administrator.</summary>
+    Public Sub LoggedIn()
+        If started Then Return
+        Login("admin", "admin")
+        started = True
+    End Sub
+
+    Public Function Login(ByVal id As String, ByVal pwd As String) As List(Of String)
+        Return Shown(Sub()
+                         Dim f = MyProject.Forms.Form_login
+                         f.TextBox_lid.Text = id
+                         f.TextBox_lpwd.Text = pwd
+                         f.Button1.PerformClick()
+                     End Sub)
+    End Function
+
+    ''' <summary>Opens a screen from the main window's menu, as a user does.</summary>
+    Public Sub Menu(ByVal item As String)
+        Run(Sub() CType(host.GetType().GetProperty(item, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(host), ToolStripMenuItem).PerformClick())
+    End Sub
+
+    ''' <summary>Closes the program's main window (ending it) and the web host.</summary>
+    Public Sub Close()
+        If web IsNot Nothing Then web.Kill()
+        If host IsNot Nothing Then host.Invoke(Sub() host.Close())
+    End Sub
+
+    Public Function Sql(ByVal query As String) As Object
+        Dim r As Object = Nothing
+        Run(Sub() r = Module1.objSQL.query_SQL(query, "one", MsgBoxResult.No))
+        Return r
+    End Function
+End Module
+
+''' <summary>Every test class shares the one running program; it is closed after the last test.</summary>
+<CollectionDefinition("program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramFixture)
+End Class
+
+Public Class ProgramFixture
+    Implements IDisposable
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Close()
+    End Sub
+End Class
