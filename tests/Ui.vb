@@ -15,7 +15,7 @@ Public Module Ui
     ''' <summary>How the next message boxes are answered (Yes, No or OK).</summary>
     Public Answer As DialogResult = DialogResult.OK
     Public Const WebPort = 8766
-    Private web As Process, started As Boolean
+    Private web As Process, started As Boolean, watch As Threading.Timer
 
     ''' <summary>My.Application's Run (splash, then main_win, whose Load opens the database and
     ''' shows the login) on a thread of its own; waits for the main window.</summary>
@@ -28,11 +28,12 @@ Public Module Ui
             Thread.Sleep(100)
             host = Windows.Forms.Application.OpenForms.OfType(Of main_win).FirstOrDefault()
         Loop
-        host.Invoke(Sub()
-                        Dim watch As New Windows.Forms.Timer With {.Interval = 50}
-                        AddHandler watch.Tick, AddressOf CloseBoxes
-                        watch.Start()
-                    End Sub)
+        ' A thread timer posts the watchers to the program's thread, which wakes its message loop
+        ' (a modal dialog's loop does not always run a forms timer there).
+        watch = New Threading.Timer(Sub()
+                                        host.BeginInvoke(New Action(Sub() CloseBoxes()))
+                                        host.BeginInvoke(New Action(Sub() FillDialogs()))
+                                    End Sub, Nothing, 50, 50)
     End Sub
 
     ''' <summary>Runs action on the program's thread; its exception is thrown here.</summary>
@@ -57,7 +58,7 @@ Public Module Ui
         Return New List(Of String)(Messages)
     End Function
 
-    Private Sub CloseBoxes(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CloseBoxes()
         For Each f As Form In New List(Of Form)(Windows.Forms.Application.OpenForms.Cast(Of Form))
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
@@ -65,6 +66,35 @@ Public Module Ui
             ElseIf TypeOf f Is Dialog1 OrElse TypeOf f Is JalneBex.FormNews Then
                 Messages.Add(f.Controls.Cast(Of Control).First(Function(c) TypeOf c IsNot Button).Text)
                 f.Close()
+            End If
+        Next
+    End Sub
+
+    Private ReadOnly pending As New Dictionary(Of Type, Action(Of Form))
+    Private dialogError As Exception
+
+    ''' <summary>Runs open on the program's thread; when it shows a dialog of type T, fill acts on
+    ''' it as a user would (it must close it). Returns the messages shown meanwhile.</summary>
+    Public Function WithDialog(Of T As Form)(ByVal open As Action, ByVal fill As Action(Of T), Optional ByVal reply As DialogResult = DialogResult.OK) As List(Of String)
+        pending(GetType(T)) = Sub(f) fill(CType(f, T))
+        dialogError = Nothing
+        Dim seen = Shown(open, reply)
+        If dialogError IsNot Nothing Then Throw New Exception(dialogError.Message, dialogError)
+        Assert.False(pending.Remove(GetType(T)), GetType(T).Name & " was not shown")
+        Return seen
+    End Function
+
+    Private Sub FillDialogs()
+        For Each f As Form In New List(Of Form)(Windows.Forms.Application.OpenForms.Cast(Of Form))
+            Dim fill As Action(Of Form) = Nothing
+            If f.Visible AndAlso pending.TryGetValue(f.GetType(), fill) Then
+                pending.Remove(f.GetType())
+                Try
+                    fill(f)
+                Catch ex As Exception
+                    dialogError = ex
+                    f.Close()
+                End Try
             End If
         Next
     End Sub
@@ -110,6 +140,7 @@ Public Module Ui
     ''' <summary>Closes the program's main window (ending it) and the web host.</summary>
     Public Sub Close()
         If web IsNot Nothing Then web.Kill()
+        If watch IsNot Nothing Then watch.Dispose()
         If host IsNot Nothing Then host.Invoke(Sub() host.Close())
     End Sub
 
