@@ -93,7 +93,7 @@ Public Module Ui
                     fill(f)
                 Catch ex As Exception
                     dialogError = ex
-                    f.Close()
+                    f.DialogResult = DialogResult.Cancel
                 End Try
             End If
         Next

@@ -18,6 +18,8 @@ Public Class Form_goods_mdi
         '設定下拉的預設值'
         cs_sn = 0
         he_sn = 0
+        DateTimePicker_as_date.CustomFormat = _MyConfig.get_config("DataFromat", "")
+        DateTimePicker_as_date.Format = DateTimePickerFormat.Custom
         If Form_goods.mdi_mode = "mdi" Then
             Dim cs_cur_row = Form_goods.DataGridView_goods.CurrentRow.Index  '取回目前所屬ROW的值
             Dim my_data = Form_goods.DataGridView_goods.DataSource.Rows(cs_cur_row)
@@ -41,8 +43,6 @@ Public Class Form_goods_mdi
             CaSn = 0
         End If
 
-        DateTimePicker_as_date.CustomFormat = _MyConfig.get_config("DataFromat", "")
-        DateTimePicker_as_date.Format = DateTimePickerFormat.Custom
 
         '[更新語系]
         GroupBox_gcs_mdi.Text = _LANGDATA.Item("EDITWIN")
