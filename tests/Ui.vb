@@ -116,6 +116,12 @@ Public Module Ui
         Next
     End Sub
 
+    Public Sub StopWebHost()
+        web.Kill()
+        web.WaitForExit()
+        web = Nothing
+    End Sub
+
     ''' <summary>Logs in once as the default administrator.</summary>
     Public Sub LoggedIn()
         If started Then Return
