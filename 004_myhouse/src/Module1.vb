@@ -271,6 +271,12 @@ Public Function MyDraw(ByVal obj As Object, ByVal e As System.Drawing.Printing.P
         panel = CType(obj, System.Windows.Forms.Panel)
         Bo = New Bitmap(panel.Width, panel.Height)
         panel.DrawToBitmap(Bo, New System.Drawing.Rectangle(0, 0, panel.Width, panel.Height))
+        ' Mono's DrawToBitmap leaves out a container's children, so each is drawn in its place.
+        For Each child As System.Windows.Forms.Control In panel.Controls
+            Dim Cb As New Bitmap(child.Width, child.Height)
+            child.DrawToBitmap(Cb, New System.Drawing.Rectangle(0, 0, child.Width, child.Height))
+            Graphics.FromImage(Bo).DrawImage(Cb, child.Left, child.Top)
+        Next
         e.Graphics.DrawImage(Bo, ppb.left, ppb.top)
     ElseIf TypeOf (obj) Is System.Windows.Forms.GroupBox Then
         Dim group As New System.Windows.Forms.GroupBox
@@ -306,9 +312,27 @@ Public Function MyCloseDataGridViewSort(ByVal DGVobj As DataGridView, ByVal SetI
         DGVobj.Columns.Item(i).SortMode = sortenable
 
     Next
+    ' Under Mono the grid makes new columns each time its table is replaced (paging, saving);
+    ' each new column takes the settings of the one of the same name that it replaces.
+    MyGridColumns(DGVobj) = New Dictionary(Of String, DataGridViewColumn)
+    For Each col As DataGridViewColumn In DGVobj.Columns
+        MyGridColumns(DGVobj)(col.Name) = col
+    Next
+    AddHandler DGVobj.ColumnAdded, AddressOf MyKeepColumn
     Return ""
 
 End Function
+Private MyGridColumns As New Dictionary(Of Object, Dictionary(Of String, DataGridViewColumn))
+Private Sub MyKeepColumn(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs)
+    Dim Old As DataGridViewColumn = Nothing
+    If MyGridColumns(sender).TryGetValue(e.Column.Name, Old) Then
+        e.Column.HeaderText = Old.HeaderText
+        e.Column.Visible = Old.Visible
+        e.Column.Width = Old.Width
+        e.Column.SortMode = Old.SortMode
+    End If
+    MyGridColumns(sender)(e.Column.Name) = e.Column
+End Sub
 Public Function SetPostArea()
     Dim c As Object = 0, dd As Object = 0
     Dim vv, ff, sql, objdata, tmpdata
