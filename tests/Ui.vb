@@ -63,12 +63,28 @@ Public Module Ui
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                 f.DialogResult = Answer
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
+                ' Page setup and print dialogs: OK.
+                Messages.Add(f.Text)
+                FindButton(f, "OK").PerformClick()
+            ElseIf TypeOf f Is PrintPreviewDialog AndAlso f.Visible Then
+                Messages.Add(f.Text)
+                f.Close()
             ElseIf TypeOf f Is Dialog1 OrElse TypeOf f Is JalneBex.FormNews Then
                 Messages.Add(f.Controls.Cast(Of Control).First(Function(c) TypeOf c IsNot Button).Text)
                 f.Close()
             End If
         Next
     End Sub
+
+    Private Function FindButton(ByVal c As Control, ByVal text As String) As Button
+        If TypeOf c Is Button AndAlso c.Text = text Then Return c
+        For Each child As Control In c.Controls
+            Dim b = FindButton(child, text)
+            If b IsNot Nothing Then Return b
+        Next
+        Return Nothing
+    End Function
 
     Private ReadOnly pending As New Dictionary(Of Type, Action(Of Form))
     Private dialogError As Exception
