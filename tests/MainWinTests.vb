@@ -30,10 +30,7 @@ Public Class MainWinTests
     Public Sub EachRefusedLoginGetsItsMessageAndMenusStayClosed()
         LoggedIn()
         Sql("INSERT OR REPLACE INTO my_user (ur_sn, ur_id, ur_pwd, ur_power, ur_quit) VALUES (90, 'nopow', 'p', '', 0), (91, 'gone', 'p', 'cust', 1), (92, 'clerk', 'p', 'cust,house', 0)")
-        Run(Sub()
-                MyProject.Forms.main_win.upd_menu(0)
-                MyProject.Forms.Form_login.Show()
-            End Sub)
+        ShowLogin()
         Assert.Equal({"請輸入帳號"}, Login("", "x"))
         Assert.Equal({"請輸入密碼"}, Login("admin", " "))
         Assert.Equal({"此帳號不存在"}, Login("admin", "wrong"))
@@ -45,8 +42,19 @@ Public Class MainWinTests
         Assert.True(Menu_info("cust").Enabled)
         Assert.True(Menu_info("house").Enabled)
         Assert.False(Menu_info("sys").Enabled)
-        Run(Sub() MyProject.Forms.Form_login.Show())
+        ShowLogin()
         Assert.Empty(Login("admin", "admin"))
+    End Sub
+
+    ''' <summary>The login again, alone in the main window, as after a language change.</summary>
+    Private Sub ShowLogin()
+        Run(Sub()
+                For Each child In MyProject.Forms.main_win.MdiChildren
+                    child.Close()
+                Next
+                MyProject.Forms.main_win.upd_menu(0)
+                MyProject.Forms.Form_login.Show()
+            End Sub)
     End Sub
 
     <Fact>
