@@ -275,7 +275,9 @@ Public Function MyDraw(ByVal obj As Object, ByVal e As System.Drawing.Printing.P
         For Each child As System.Windows.Forms.Control In panel.Controls
             Dim Cb As New Bitmap(child.Width, child.Height)
             child.DrawToBitmap(Cb, New System.Drawing.Rectangle(0, 0, child.Width, child.Height))
-            Graphics.FromImage(Bo).DrawImage(Cb, child.Left, child.Top)
+            Using G = Graphics.FromImage(Bo)
+                G.DrawImage(Cb, child.Left, child.Top)
+            End Using
         Next
         e.Graphics.DrawImage(Bo, ppb.left, ppb.top)
     ElseIf TypeOf (obj) Is System.Windows.Forms.GroupBox Then
