@@ -31,7 +31,7 @@ Public Class SqlSchema
                     Result = objSQL.query_SQL(item, "", MsgBoxResult.No)
                     ' The first failed statement ends the run with SchemaRS False, skipping later
                     ' tables and the shared script.
-                    If Result = False Then
+                    If TypeOf Result Is Exception Then
                         SchemaRS = False
                         Return ""
                     End If
@@ -49,7 +49,7 @@ Public Class SqlSchema
                 ' skipped.
                 If item <> "" Then
                     Result = objSQL.query_SQL(item, "", MsgBoxResult.No)
-                    If Result = False Then
+                    If TypeOf Result Is Exception Then
                         SchemaRS = False
                         Return ""
                     End If

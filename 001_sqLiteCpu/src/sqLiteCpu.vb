@@ -164,13 +164,13 @@ ReadEnd:
         Catch th As System.Data.SQLite.SQLiteException
             If (ret = MsgBoxResult.Yes) Then
                 Dim stackStr As Object = Environment.StackTrace
-                Dim arr As Object = stackStr.Split(vbCrLf)
+                Dim arr As Object = stackStr.Split(vbLf)
                 Tdebug_show("呼叫處:" & arr(3) & vbCrLf & sql)
                 Return th
             Else
                 Tdebug_show(sql)
                 Dim stackStr As Object = Environment.StackTrace
-                Dim arr As Object = stackStr.Split(vbCrLf)
+                Dim arr As Object = stackStr.Split(vbLf)
                 MsgBox("SQL Error: 呼叫處:" & arr(3) & th.Message)
                 Try
                     Using sw As StreamWriter = File.CreateText("./debug_0.txt")
@@ -257,7 +257,7 @@ ReadEnd:
     End Function
     Function Tdebug_show(ParamArray list() As Object)
         Dim stackStr As Object = Environment.StackTrace
-        Dim arr As Object = stackStr.Split(vbCrLf)
+        Dim arr As Object = stackStr.Split(vbLf)
         Console.WriteLine("呼叫處:" & arr(3))
         Dim showstr As Object = "", objpac As New Dictionary(Of String, Object), objparr(list.Length) As Object
         For i As Integer = 0 To list.Length - 1

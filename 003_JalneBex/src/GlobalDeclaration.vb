@@ -1,6 +1,6 @@
 Public Module Module1
     Public Function myMsgbox(ByVal msg)
-        Dim CallerSF = Environment.StackTrace.Split(vbCrLf)
+        Dim CallerSF = Environment.StackTrace.Split(vbLf)
         Dim msgbox_str As Object = "呼叫處:" & CallerSF(3)
 
         msgbox_str = msgbox_str & (vbCrLf & "msg:" & msg)
@@ -9,7 +9,7 @@ Public Module Module1
         '結束-----------------------------------------------------------------------
     End Function
     Public Function Tdebug_show(ByVal ParamArray list() As Object)
-        Dim CallerSF = Environment.StackTrace.Split(vbCrLf)
+        Dim CallerSF = Environment.StackTrace.Split(vbLf)
         Dim iCnt As Integer
         Dim sCallStr As Object
         Dim oEnv As New Dictionary(Of String, Object)

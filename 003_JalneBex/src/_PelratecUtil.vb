@@ -326,7 +326,7 @@ Public Class _PelratecUtil
     End Function
     Public Function myMsgbox(ByVal msg)
         Dim st As Object = System.Environment.StackTrace
-        Dim lines As Object = st.Split(vbCrLf)
+        Dim lines As Object = st.Split(vbLf)
 
         ' Index 3 assumes the caller's frame comes after the frames for reading the stack trace
         ' and for this method.
