@@ -90,8 +90,10 @@ Public Class main_win
         For Each child In MdiChildren
             If child IsNot f Then child.Close()
         Next
-        ' Parent set before Show: under Mono, setting it in the form's Load makes Load run twice.
+        ' Parent and size set before Show: under Mono, setting the parent in the form's Load makes
+        ' Load run twice, and Load lays its screen out on the maximised size.
         f.MdiParent = Me
+        f.WindowState = FormWindowState.Maximized
         f.Show()
         f.Activate()
     End Sub
