@@ -22,7 +22,7 @@ Public Class TenantHouseTests
         ' The district list follows the city.
         Assert.Equal("新北市/板橋區", Sql("SELECT ct_add_a1 || '/' || ct_add_a2 FROM cust WHERE ct_sn=" & sn))
 
-        SelectRow(sn)
+        SelectRow(Function() MyProject.Forms.Form_cust.DataGridView_cust, "ct_sn", sn)
         WithDialog(Of Form_cust_mdi)(Sub() MyProject.Forms.Form_cust.Button_mdi.PerformClick(),
                                      Sub(d)
                                          Assert.Equal("板橋區", d.ComboBox_a2.Text)
@@ -31,7 +31,7 @@ Public Class TenantHouseTests
                                      End Sub)
         Assert.Equal("0944555666", Sql("SELECT ct_mob FROM cust WHERE ct_sn=" & sn))
 
-        SelectRow(sn)
+        SelectRow(Function() MyProject.Forms.Form_cust.DataGridView_cust, "ct_sn", sn)
         shown = WithDialog(Of Form_cust_mdi)(Sub() MyProject.Forms.Form_cust.Button_mdi.PerformClick(),
                                              Sub(d)
                                                  d.Button_del.PerformClick()
@@ -90,7 +90,7 @@ Public Class TenantHouseTests
         Assert.Equal(tenant, Sql("SELECT ct_sn FROM house WHERE he_sn=" & sn))
         Assert.Equal("臺北市/中正區/15000", Sql("SELECT he_add_a1 || '/' || he_add_a2 || '/' || he_letting FROM house WHERE he_sn=" & sn))
 
-        SelectHouse(sn)
+        SelectRow(Function() MyProject.Forms.Form_house.DataGridView_house, "he_sn", sn)
         WithDialog(Of Form_house_mdi)(Sub() MyProject.Forms.Form_house.Button_mdi.PerformClick(),
                                       Sub(d)
                                           Assert.Equal("Lin", d.ComboBox_ct_sn.Text)
@@ -99,7 +99,7 @@ Public Class TenantHouseTests
                                       End Sub)
         Assert.Equal("House L2", Sql("SELECT he_name FROM house WHERE he_sn=" & sn))
 
-        SelectHouse(sn)
+        SelectRow(Function() MyProject.Forms.Form_house.DataGridView_house, "he_sn", sn)
         WithDialog(Of Form_house_mdi)(Sub() MyProject.Forms.Form_house.Button_mdi.PerformClick(),
                                       Sub(d) d.Button_del.PerformClick(), DialogResult.Yes)
         Assert.Equal(0L, Sql("SELECT count(*) FROM house WHERE he_sn=" & sn))
@@ -114,17 +114,11 @@ Public Class TenantHouseTests
         Assert.Equal({_NO_PAYUSB_COMM_STR}, Shown(Sub() MyProject.Forms.Form_house.btn_export.PerformClick()))
     End Sub
 
-    Private Sub SelectRow(ByVal sn As Object)
+    ''' <summary>Makes the row whose key column holds sn the grid's current row.</summary>
+    Private Sub SelectRow(ByVal grid As Func(Of DataGridView), ByVal key As String, ByVal sn As Object)
         Run(Sub()
-                Dim g = MyProject.Forms.Form_cust.DataGridView_cust
-                g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("ct_sn").Value.ToString() = sn.ToString()).Cells("ct_name")
-            End Sub)
-    End Sub
-
-    Private Sub SelectHouse(ByVal sn As Object)
-        Run(Sub()
-                Dim g = MyProject.Forms.Form_house.DataGridView_house
-                g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("he_sn").Value.ToString() = sn.ToString()).Cells("he_name")
+                Dim g = grid()
+                g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(key).Value.ToString() = sn.ToString()).Cells(key.Replace("_sn", "_name"))
             End Sub)
     End Sub
 End Class
