@@ -62,12 +62,16 @@ Public Class MainWinTests
         LoggedIn()
         Try
             Menu("Menu_sys_set")
+            Dim loads = 0
             Run(Sub()
                     Dim f = MyProject.Forms.Form_sys
+                    AddHandler MyProject.Forms.Form_login.Load, Sub() loads += 1
                     f.RadioButton_en.Checked = True
                     f.Button_sys_save.PerformClick()
                 End Sub)
             Assert.Equal("LANG=2", IO.File.ReadAllLines("my.ini").First(Function(l) l.StartsWith("LANG")))
+            ' One login form, loaded once (a second Load left a dead copy of it on screen).
+            Assert.Equal(1, loads)
             Assert.Equal("Income", IOdata(1))
             Assert.Equal("Tenants", Menu_info("cust").Text)
             Assert.False(Menu_info("cust").Enabled)

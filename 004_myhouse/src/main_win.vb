@@ -62,6 +62,9 @@ Public Class main_win
         For Each child In MdiChildren
             child.Close()
         Next
+        ' As in Menu_Click: the login's parent and size before Show (LogMode 0), not in its Load.
+        Form_login.MdiParent = Me
+        Form_login.WindowState = FormWindowState.Maximized
         Form_login.Show()
     End Sub
 
