@@ -91,6 +91,8 @@ Public Class BookTests
         Assert.Equal("40,100", found(Sub(f) f.ComboBox_he_sn.SelectedIndex = f.ComboBox_he_sn.FindStringExact("House B")))
         Assert.Equal("8,100", found(Sub(f) f.ComboBox_ct_sn.SelectedIndex = f.ComboBox_ct_sn.FindStringExact("Ho")))
         Assert.Equal("8,40", found(Sub(f) f.RadioButton_o.Checked = True))
+        ' Expense only: the expense total is that of the listed rows, and the balance is held at 0.
+        Run(Sub() Assert.Equal({"0", "48", "0"}, {Book().Label_IMoney.Text, Book().Label_OMoney.Text, Book().Label_Smoney.Text}))
         Assert.Equal("200", found(Sub(f)
                                       f.RadioButton_i.Checked = True
                                       f.ComboBox_i.SelectedIndex = f.ComboBox_i.FindStringExact("押金")

@@ -214,7 +214,8 @@ Public Class Form_goods
             ElseIf RadioButton_i.Checked = True Then
                 _NowOmoney = 0
             Else
-                _NowOmoney = _NowSmoney
+                sql = "SELECT SUM(as_money) FROM " & S_tab_and_lj & s_where & " and as_type=0"
+                _NowOmoney = Val(objSQL.query_SQL(sql, "one", MsgBoxResult.No))
             End If
 
         End If

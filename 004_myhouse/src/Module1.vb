@@ -332,6 +332,7 @@ Private Sub MyKeepColumn(ByVal sender As Object, ByVal e As DataGridViewColumnEv
         e.Column.Visible = Old.Visible
         e.Column.Width = Old.Width
         e.Column.SortMode = Old.SortMode
+        e.Column.DisplayIndex = Old.DisplayIndex
     End If
     MyGridColumns(sender)(e.Column.Name) = e.Column
 End Sub
