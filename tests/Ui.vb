@@ -69,6 +69,8 @@ Public Module Ui
                 FindButton(f, "OK").PerformClick()
             ElseIf TypeOf f Is PrintPreviewDialog AndAlso f.Visible Then
                 Messages.Add(f.Text)
+                ' Drawn before it closes, as a user sees it: the preview renders its pages.
+                CType(f, PrintPreviewDialog).PrintPreviewControl.Refresh()
                 f.Close()
             ElseIf TypeOf f Is Dialog1 OrElse TypeOf f Is JalneBex.FormNews Then
                 Messages.Add(f.Controls.Cast(Of Control).First(Function(c) TypeOf c IsNot Button).Text)

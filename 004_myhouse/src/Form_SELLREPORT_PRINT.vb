@@ -228,6 +228,7 @@ Public Class Form_SELLREPORT_PRINT
         ptr.Document = PrintText
         If ptr.ShowDialog = Windows.Forms.DialogResult.OK Then
             '若使用者按下列印，將設定好的內容送到印表機
+            PrintText.PrintController = New Printing.StandardPrintController '預覽留下的控制器會再印成預覽
             PrintText.Print()
             update_list(1)
         End If
