@@ -49,6 +49,7 @@ Public Class SmsTests
         Assert.NotEqual("demo123", Sql("SELECT cont1 FROM myconfig WHERE id='SMS_PWD'"))
         Dim before = CInt(Sql("SELECT count(*) FROM notice_log"))
         Menu("Menu_sms")
+        Run(Sub() Assert.Equal("簡訊資料", MyProject.Forms.Form_sms.Text))
         Assert.Equal({"簡訊已送出"}, Send("0912-345-678", "房租 due"))
         Dim later = Now.AddDays(1)
         Assert.Equal({"簡訊已預約 " & later.ToString("yyyyMMdd HH:mm")}, Send("0912345678", "later", later))
@@ -60,6 +61,11 @@ Public Class SmsTests
         Assert.Equal("demo,demo123,3", IO.File.ReadAllText(IO.Path.Combine(folder, "sms_accounts.txt")).Trim())
         ' The list shows the log.
         Run(Sub() Assert.Contains("later", MyProject.Forms.Form_sms.DataGridView_member.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("nl_cont").Value))))
+        ' The box around the list holds the whole grid, so a page's 15 rows are in view.
+        Run(Sub()
+                Dim f = MyProject.Forms.Form_sms
+                Assert.InRange(f.DataGridView_member.Bottom, 0, f.GroupBox_member.DisplayRectangle.Bottom)
+            End Sub)
     End Sub
 
     <Fact>

@@ -37,14 +37,15 @@ Public Class Form_sms
         Me.GroupBox_top.Location = New Point(hw, Me.GroupBox_top.Location.Y)
         ' Sizing the grid for 15 rows plus header: 24 * (15 + 1.5) - 10 = 386.
         Me.DataGridView_member.Height = Me.DataGridView_member.RowTemplate.Height * (list_PageRec + 1.5) - 10
-        Me.GroupBox_member.Height = Me.DataGridView_member.Height + 60
+        ' The box ends 14 below the grid, as in the designer (the grid starts below the paging row).
+        Me.GroupBox_member.Height = Me.DataGridView_member.Bottom + 14
         Me.GroupBox_member.Location = New Point(hw, Me.GroupBox_top.Location.Y + Me.GroupBox_top.Height + 20)
-        ' The min and max sizes pin the box at 958x316, whatever height was set above.
-        Me.GroupBox_member.MaximumSize = New Size(958, 316)
-        Me.GroupBox_member.MinimumSize = New Size(958, 316)
+        ' The min and max sizes pin the box at 958 wide and the height set above.
+        Me.GroupBox_member.MaximumSize = New Size(958, Me.GroupBox_member.Height)
+        Me.GroupBox_member.MinimumSize = New Size(958, Me.GroupBox_member.Height)
         main_win.MinimumSize = New Size(958, Me.GroupBox_member.Size.Height + Me.GroupBox_top.Size.Height + 100)
         '-翻譯===========
-        Me.Text = _LANGDATA("MEMB_MENU")
+        Me.Text = _LANGDATA("SMS_MENU")
         Me.GroupBox_top.Text = _LANGDATA("SMS_SEND")
         Me.GroupBox_member.Text = _LANGDATA("SMS_REC")
 
