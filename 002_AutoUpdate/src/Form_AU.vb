@@ -166,7 +166,7 @@ Public Class Form_AU
             Using SW As StreamWriter = File.CreateText("./au_err.txt")
                 SW.WriteLine(Now())
                 SW.WriteLine(address)
-                SW.WriteLine(e)
+                SW.WriteLine(e.Error)
                 SW.Close()
             End Using
             MsgBox("下載失敗！" & e.Error.Message)
