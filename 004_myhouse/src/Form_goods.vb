@@ -208,10 +208,7 @@ Public Class Form_goods
             _NowSmoney = Val(sum_all(0)("SMoney"))
             ' The expense total depends on the radio buttons as they are when the list reloads,
             ' not when MySubWhere was built.
-            If RadioButton_all.Checked = True Then
-                sql = "SELECT SUM(as_money) FROM " & S_tab_and_lj & s_where & " and as_type=0"
-                _NowOmoney = Val(objSQL.query_SQL(sql, "one", MsgBoxResult.No))
-            ElseIf RadioButton_i.Checked = True Then
+            If RadioButton_i.Checked = True Then
                 _NowOmoney = 0
             Else
                 sql = "SELECT SUM(as_money) FROM " & S_tab_and_lj & s_where & " and as_type=0"
