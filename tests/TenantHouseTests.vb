@@ -54,6 +54,8 @@ Public Class TenantHouseTests
         Run(Sub()
                 Dim f = MyProject.Forms.Form_cust
                 Assert.Equal(20, f.DataGridView_cust.Rows.Count)
+                ' The box holds the whole grid, so the page's 20 rows are in view.
+                Assert.InRange(f.DataGridView_cust.Bottom, 0, f.GroupBox_cust.DisplayRectangle.Bottom)
                 Dim pages = (total + 19) \ 20
                 Assert.Equal("頁數: 1 / " & pages, f.Label_page.Text)
                 f.Button_up.PerformClick()
@@ -76,6 +78,7 @@ Public Class TenantHouseTests
         Sql("INSERT INTO cust (ct_name) VALUES ('Lin')")
         Dim tenant = Sql("SELECT max(ct_sn) FROM cust")
         Menu("Menu_house")
+        Run(Sub() Assert.InRange(MyProject.Forms.Form_house.DataGridView_house.Bottom, 0, MyProject.Forms.Form_house.GroupBox_house.DisplayRectangle.Bottom))
         Dim shown = WithDialog(Of Form_house_mdi)(Sub() MyProject.Forms.Form_house.Button_add.PerformClick(),
                                                    Sub(d)
                                                        d.TextBox_he_name.Text = "House L"

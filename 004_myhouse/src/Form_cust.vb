@@ -18,15 +18,15 @@ Public Class Form_cust
 
             Me.now_Where = " WHERE ct_sn >0 "
             ' Fit the grid to one page of rows plus the header: 24 * (20 + 1.5) - 10 = 506, and
-            ' the group box is 60 taller.
-            Me.DataGridView_cust.Height = ((Me.DataGridView_cust.RowTemplate.Height * (Me.list_PageRec + 1.5)) - 10) : Me.GroupBox_cust.Height = Me.DataGridView_cust.Height + 60
+            ' the group box ends 9 below the grid, as in the designer (the grid starts below the paging row).
+            Me.DataGridView_cust.Height = ((Me.DataGridView_cust.RowTemplate.Height * (Me.list_PageRec + 1.5)) - 10) : Me.GroupBox_cust.Height = Me.DataGridView_cust.Bottom + 9
 
             Me.GroupBox_cust.Anchor = (AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top)
             Me.GroupBox_cust.Width = 800
             Me.DataGridView_cust.Width = Me.GroupBox_cust.Width - 10
             Me.GroupBox_cust.Location = New Point(((Me.Size.Width - Me.GroupBox_cust.Width) / 2), ((Me.Size.Height - Me.GroupBox_cust.Height) / 2))
-            Me.GroupBox_cust.MaximumSize = New Size(800, 503)
-            Me.GroupBox_cust.MinimumSize = New Size(800, 503)
+            Me.GroupBox_cust.MaximumSize = New Size(800, Me.GroupBox_cust.Height)
+            Me.GroupBox_cust.MinimumSize = New Size(800, Me.GroupBox_cust.Height)
             main_win.MinimumSize = New Size(800, 503)
 
             Me.Text = _LANGDATA("CUST_MENU")

@@ -21,7 +21,8 @@ Public Class Form_house
         ' With 24-pixel rows and 20 per page: 24 × 21.5 − 10 = 506 pixels.
         DataGridView_house.Height = (DataGridView_house.RowTemplate.Height * (list_PageRec + 1.5)) - 10
 
-        GroupBox_house.Height = DataGridView_house.Height + 60
+        ' The box ends 10 below the grid, as in the designer (the grid starts below the paging row).
+        GroupBox_house.Height = DataGridView_house.Bottom + 10
         GroupBox_house.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         GroupBox_house.Width = 800
         DataGridView_house.Width = GroupBox_house.Width - 10
@@ -29,8 +30,8 @@ Public Class Form_house
         GroupBox_house.Location = New System.Drawing.Point((Me.Size.Width - GroupBox_house.Width) / 2, (Me.Size.Height - GroupBox_house.Height) / 2)
 
         '設定最大最小尺寸
-        GroupBox_house.MaximumSize = New System.Drawing.Size(800, 503)
-        GroupBox_house.MinimumSize = New System.Drawing.Size(800, 503)
+        GroupBox_house.MaximumSize = New System.Drawing.Size(800, GroupBox_house.Height)
+        GroupBox_house.MinimumSize = New System.Drawing.Size(800, GroupBox_house.Height)
         main_win.MinimumSize = New System.Drawing.Size(800, 503)
 
 
