@@ -31,6 +31,11 @@ Public Class MainWinTests
         LoggedIn()
         Sql("INSERT OR REPLACE INTO my_user (ur_sn, ur_id, ur_pwd, ur_power, ur_quit) VALUES (90, 'nopow', 'p', '', 0), (91, 'gone', 'p', 'cust', 1), (92, 'clerk', 'p', 'cust,house', 0)")
         ShowLogin()
+        ' The box holds its buttons whole.
+        Run(Sub()
+                Dim f = MyProject.Forms.Form_login
+                Assert.InRange(Math.Max(f.Button1.Bottom, f.Button2.Bottom), 0, f.GroupBox_login.DisplayRectangle.Bottom)
+            End Sub)
         Assert.Equal({"請輸入帳號"}, Login("", "x"))
         Assert.Equal({"請輸入密碼"}, Login("admin", " "))
         Assert.Equal({"此帳號不存在"}, Login("admin", "wrong"))

@@ -15,8 +15,8 @@ Public Class Form_login
         Button2.Text = _LANGDATA.Item("GIVE_UP")  '放棄
         GroupBox_login.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top
         GroupBox_login.Location = New Drawing.Point((Me.Size.Width - GroupBox_login.Width) / 2, (Me.Size.Height - GroupBox_login.Height) / 2)
-        GroupBox_login.MaximumSize = New Size(408, 245)
-        GroupBox_login.MinimumSize = New Size(408, 245)
+        GroupBox_login.MaximumSize = GroupBox_login.Size
+        GroupBox_login.MinimumSize = GroupBox_login.Size
 
         main_win.MinimumSize = New Size(408, 300)
     End Sub
