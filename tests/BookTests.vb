@@ -117,6 +117,7 @@ Public Class BookTests
                 f.Button_sch.PerformClick()
                 Assert.Equal("頁數: 1 / 2", f.Label_page.Text)
                 Assert.Equal(16, f.DataGridView_goods.Rows.Count)
+                Assert.InRange(f.DataGridView_goods.Bottom, 0, f.GroupBox_goods.DisplayRectangle.Bottom)
                 f.Button_np.PerformClick()
                 Assert.Equal("頁數: 2 / 2", f.Label_page.Text)
                 Assert.Equal(4, f.DataGridView_goods.Rows.Count)

@@ -53,13 +53,16 @@ Public Class Form_goods
         MySubWhere = ""
         DataGridView_goods.MultiSelect = False
         DataGridView_goods.Height = 420
+        ' The box ends 9 below the grid (the grid starts below the search rows).
+        GroupBox_goods.Height = DataGridView_goods.Bottom + 9
 
         GroupBox_goods.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         GroupBox_goods.Location = New Point((Me.Size.Width - GroupBox_goods.Width) / 2, (Me.Size.Height - GroupBox_goods.Height) / 2)
 
-        ' Equal minimum and maximum sizes keep the box fixed while it stays anchored on all sides.
-        GroupBox_goods.MaximumSize = New Size(988, 560)
-        GroupBox_goods.MinimumSize = New Size(988, 560)
+        ' Equal minimum and maximum sizes keep the box fixed at 988 wide and the height set above
+        ' while it stays anchored on all sides.
+        GroupBox_goods.MaximumSize = New Size(988, GroupBox_goods.Height)
+        GroupBox_goods.MinimumSize = New Size(988, GroupBox_goods.Height)
 
         main_win.MinimumSize = New Size(988, 700)
 
