@@ -272,13 +272,13 @@ Public Function MyDraw(ByVal obj As Object, ByVal e As System.Drawing.Printing.P
         Bo = New Bitmap(panel.Width, panel.Height)
         panel.DrawToBitmap(Bo, New System.Drawing.Rectangle(0, 0, panel.Width, panel.Height))
         ' Mono's DrawToBitmap leaves out a container's children, so each is drawn in its place.
-        For Each child As System.Windows.Forms.Control In panel.Controls
-            Dim Cb As New Bitmap(child.Width, child.Height)
-            child.DrawToBitmap(Cb, New System.Drawing.Rectangle(0, 0, child.Width, child.Height))
-            Using G = Graphics.FromImage(Bo)
+        Using G = Graphics.FromImage(Bo)
+            For Each child As System.Windows.Forms.Control In panel.Controls
+                Dim Cb As New Bitmap(child.Width, child.Height)
+                child.DrawToBitmap(Cb, New System.Drawing.Rectangle(0, 0, child.Width, child.Height))
                 G.DrawImage(Cb, child.Left, child.Top)
-            End Using
-        Next
+            Next
+        End Using
         e.Graphics.DrawImage(Bo, ppb.left, ppb.top)
     ElseIf TypeOf (obj) Is System.Windows.Forms.GroupBox Then
         Dim group As New System.Windows.Forms.GroupBox
