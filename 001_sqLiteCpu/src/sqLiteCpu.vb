@@ -264,7 +264,7 @@ ReadEnd:
             objparr(i) = list(i)
             showstr &= "{" & i & "},"
         Next
-        showstr = Mid(showstr, 1, Len(showstr) - 1)
+        showstr = Mid(showstr, 1, Math.Max(Len(showstr) - 1, 0))
         Console.WriteLine(showstr, objparr)
         Return ""
     End Function

@@ -36,7 +36,7 @@ Module Module1
             ' "{0},{1},{2}".
             bmsg = bmsg & "{" & CStr(i) & "},"
         Next
-        bmsg = Mid(bmsg, 1, Len(bmsg) - 1)
+        bmsg = Mid(bmsg, 1, Math.Max(Len(bmsg) - 1, 0))
         Console.WriteLine(bmsg, oArry)
         Return ""
     End Function

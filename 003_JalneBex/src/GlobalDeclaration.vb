@@ -26,7 +26,7 @@ Public Module Module1
             sCallStr = sCallStr & ("{" & iCnt & "},")
         Next
 
-        sCallStr = Mid(CStr(sCallStr), 1, Len(sCallStr) - 1)
+        sCallStr = Mid(CStr(sCallStr), 1, Math.Max(Len(sCallStr) - 1, 0))
         Console.WriteLine(sCallStr, oEnvArr)
         Return ""
     End Function

@@ -244,8 +244,7 @@ Public Function Tdebug_show(ByVal ParamArray list() As Object)
         ' off.
         par = par & "{" & i & "},"
     Next
-    ' With no arguments, the length passed is -1 and Mid throws.
-    par = Mid(par, 1, Len(par) - 1)
+    par = Mid(par, 1, Math.Max(Len(par) - 1, 0))
 
     Console.WriteLine(par, par_array)
     Return ""
