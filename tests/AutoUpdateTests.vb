@@ -34,4 +34,23 @@ Public Class AutoUpdateTests
             If IO.Directory.Exists("au_sub") Then IO.Directory.Delete("au_sub", True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub MissingProgramStopsTheUpdateAtItsMessage()
+        ' Form_AU looks for myhouse.exe in Application.StartupPath, here the test runner's folder,
+        ' which holds none; the server has no update to offer.
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "myhouse_web_au")
+        IO.Directory.CreateDirectory(IO.Path.Combine(folder, "update"))
+        StartWebHost(folder)
+        Dim timerOn = True
+        Dim msgs = Shown(Sub()
+                             Dim au As New AutoUpdate.Form_AU
+                             au.Show()
+                             timerOn = au.Timer1.Enabled
+                             au.Dispose()
+                         End Sub)
+        StopWebHost()
+        Assert.Contains("myhouse.exe", msgs.Single())
+        Assert.False(timerOn)
+    End Sub
 End Class

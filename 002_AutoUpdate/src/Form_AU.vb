@@ -12,6 +12,7 @@ Public Class Form_AU
             ''網路不通
             MsgBox("無法進行更新,請確認網路連線是否正常!")
             Me.Close()
+            Return
         End If
         updateHost = updateHost & oIniInfo.GetIniValue("DATA", "HOST")
         exeStr = oIniInfo.GetIniValue("DATA", "TARPROG")
@@ -25,13 +26,16 @@ Public Class Form_AU
         Catch ex As Exception
             MsgBox(ex.Message)
             Me.Close()
+            Return
         End Try
         ''-------------------------------------------------------------------
         ''get websit cpu version
         Dim Gp = New GetWebCpu_v1
         webRs = Gp.GetCont(strRequest, "utf-8")
         '-------------------------------------------------------------------
-        If Not (Trim(webRs) = "" OrElse webRs <= tarVer) Then
+        ' Compared as versions where the server's answer is one (1.10 is newer than 1.9).
+        Dim webVer As Version = Nothing
+        If Not (Trim(webRs) = "" OrElse (Version.TryParse(webRs, webVer) AndAlso webVer <= New Version(tarVer))) Then
             Dim dNews = ChkNews(UCase(exeStr))
             If dNews = "-1" Then
                 MsgBox("線上通知讀取錯誤,中止程式")

@@ -16,6 +16,7 @@ Public Class GetWebCpu_v1
             encode = System.Text.Encoding.GetEncoding(myencode)
             Dim sr As StreamReader = New StreamReader(ReceiveStream, encode)
             Dim strHTML As Object = sr.ReadToEnd()
+            sr.Close()
             Return strHTML
         Catch ex As Exception
             ' Any failure returns the text "Err", which callers cannot tell apart from a page

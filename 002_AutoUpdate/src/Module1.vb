@@ -85,7 +85,7 @@ Module Module1
             ' missing file throws and yields "-1".
             Dim binPath = Application.StartupPath + "\" & sMode.ToLower & ".exe"
             Dim version = Diagnostics.FileVersionInfo.GetVersionInfo(binPath).FileVersion.ToString()
-            sURL = sURL & sPara : sPara &= "&ver=" & version : sURL = sURL & sPara
+            sURL = sURL & sPara : sPara = "&ver=" & version : sURL = sURL & sPara
             Dim retJsonVal = myGetWeb(sURL, 0)
             jobj = JsonConvert.DeserializeObject(retJsonVal)
             sStatus = jobj("stat").ToString
