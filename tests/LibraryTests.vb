@@ -127,9 +127,13 @@ Public Class LibraryTests
                      db.query_SQL("UPDATE myconfig SET cont1='other' WHERE id='SMS_ID'", "", MsgBoxResult.No)
                      Assert.Equal("other", cfg.reget_config("SMS_ID", "cont1"))
                      ' MySQL's REPLACE ... SET is refused by SQLite: its message shows and nothing is written.
-                     Dim msgs = Shown(Sub() cfg.replace_config_sp(New Dictionary(Of String, Object) From {{"id", "X"}, {"cont1", "y"}}))
+                     Dim written As Object = True
+                     Dim msgs = Shown(Sub() written = cfg.replace_config_sp(New Dictionary(Of String, Object) From {{"id", "X"}, {"cont1", "y"}}))
                      Assert.Contains("SQL Error", msgs.Single())
                      Assert.Null(db.query_SQL("SELECT cont1 FROM myconfig WHERE id='X'", "one", MsgBoxResult.No))
+                     ' The failure is handed back, and the cache keeps what the database holds.
+                     Assert.Null(written)
+                     Assert.Null(cfg.get_config("X", "cont1"))
                      db.Dispose_SQL()
                  End Sub, Scripts)
     End Sub

@@ -133,7 +133,7 @@ Public Class _PelratecConfig 'LOCALDB 設定檔
             setSql = setSql & " , mdi_date=" & objSQL.check_text(_MyToDayObj("main"))
             setSql = setSql & " , mdi_no =" & MEMBER_INFO("SN")
 
-            objSQL.query_SQL(setSql, "", MsgBoxResult.No)
+            If TypeOf objSQL.query_SQL(setSql, "", MsgBoxResult.No) Is Exception Then Return sqlCmd
             sqlCmd = True
             Data(skey) = DatObj
         End If

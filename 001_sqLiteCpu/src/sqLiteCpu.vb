@@ -25,12 +25,12 @@ Public Class sqLiteCpu
 
         connectionString = sb.ConnectionString
         conn = New SQLiteConnection(connectionString)
+        Dim trans As Object = Nothing
 
         Try 'SQL Update & Insert segment
             'Open Database
             conn.Open()  '連線資料庫
             If _isCreate = 1 Then
-                Dim trans As Object
                 Dim SCHEMA_ As Object
                 trans = conn.BeginTransaction()
                 SCHEMA_ = New SqlSchema(Me)
@@ -46,6 +46,7 @@ Public Class sqLiteCpu
             End If
             Return True
         Catch ex As Exception
+            If trans IsNot Nothing Then trans.Dispose() '未完成的交易回復
             MsgBox("SQL Error: " + ex.Message) 'SQL 執行錯誤
         End Try
 
