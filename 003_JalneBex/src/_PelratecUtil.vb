@@ -22,6 +22,7 @@ Public Class _PelratecUtil
     Friend threads As New Dictionary(Of Integer, [Delegate])
     Friend forms As New Dictionary(Of Integer, Windows.Forms.Form)
     Friend paramarrays As New Dictionary(Of Integer, Object())
+    Dim lastCode As Integer = 0
     Sub New()
         ' A relative path resolves against the current directory, not the program's folder.
         oIniInfo = New IniClass(".\my.ini")  '取得 my.ini
@@ -33,8 +34,9 @@ Public Class _PelratecUtil
                    ByVal ParamArray args() As Object)
 
         Dim tmr As Timer
-        ' Random codes key the four dictionaries. A repeated code makes Add throw.
-        Dim code As Object = (New Random()).Next(0, Integer.MaxValue)
+        ' A running code keys the four dictionaries, so two calls in one clock tick get two codes.
+        lastCode += 1
+        Dim code As Object = lastCode
 
         tmr = New Timer()
         tmr.Enabled = True
@@ -67,6 +69,8 @@ Public Class _PelratecUtil
         forms(code).Invoke(threads(code), paramarrays(code))
         threads(code) = Nothing
         threads.Remove(code)
+        forms.Remove(code)
+        paramarrays.Remove(code)
 
 
         sender.Dispose()
@@ -404,9 +408,9 @@ Public Class _PelratecUtil
             Dim projBinFile = Application.StartupPath & "\" & sMode.ToLower & ".exe"
             nowVer = FileVersionInfo.GetVersionInfo(projBinFile).FileVersion.ToString
             myWebLink = myWebLink & myVerLink '串接網址
-            myVerLink &= "&ver=" & nowVer '串接版本
+            myVerLink = "&ver=" & nowVer '串接版本
             myWebLink = myWebLink & myVerLink '串接網址
-            jsonString = myGetWeb(myWebLink & myVerLink, 0)
+            jsonString = myGetWeb(myWebLink, 0)
             jo = JsonConvert.DeserializeObject(jsonString)
             netVer = jo("stat").ToString
             If netVer = 1 Then
@@ -429,11 +433,11 @@ Public Class _PelratecUtil
         ' Val stops at the second dot, so "6.1.7601..." gives 6.1. Only version 6.1 reports WIN7,
         ' and everything else reports XP.
         Dim OS_Plat = Val(myOSVersion.Version.ToString)
-        Dim OS_isX64 = Val(myOSVersion.Version.ToString)
+        Dim OS_isX64 = Environment.Is64BitOperatingSystem
         Select Case OS_Plat
             Case 6.1
                 retVar = "WIN7"
-                If OS_isX64 >= OS_isX64 Then retVar = retVar & "x64"
+                If OS_isX64 Then retVar = retVar & "x64"
             Case Else
                 retVar = "XP"
         End Select
@@ -462,7 +466,7 @@ Public Class _PelratecUtil
                 Dim fname = Application.StartupPath & "/Resources/loadingAnimation.gif"
                 If File.Exists(fname) Then
                     Dim myImage1 As Image: myImage1 = Image.FromFile(fname)
-                    tmpObj.Controls("PictureBox_loading").Image = Image.FromFile(fname)
+                    tmpObj.Controls("PictureBox_loading").Image = myImage1
                 End If
                 _tmpForm = tmpObj
             Case "OPEN" '打開
