@@ -126,6 +126,29 @@ Public Class BookTests
     End Sub
 
     <Fact>
+    Public Sub PickersSelectTheGivenEntryWithOrWithoutTheBlankFirst()
+        LoggedIn()
+        Sql("INSERT INTO cust (ct_name) VALUES ('Picker')")
+        Sql("INSERT INTO goods_cat_2 (ca_sn, c2_idx, c2_name) VALUES (1, 1, 'Jan'), (1, 2, 'Feb')")
+        Dim tenant = Sql("SELECT max(ct_sn) FROM cust"), feb = Sql("SELECT max(c2_sn) FROM goods_cat_2")
+        Dim picked = Function(c As ComboBox) CType(c.SelectedItem, MyChkbItem)?.value
+        Run(Sub()
+                Dim c As New ComboBox
+                SetCust(c, "", "init")
+                SetCust(c, tenant, "")
+                Assert.Equal(CStr(tenant), picked(c))
+                SetGcmSel(c, "", "init")
+                SetGcmSel(c, 2, "set_spc")
+                Assert.Equal("2", picked(c))
+                SetGcs(c, "1", feb, "init")
+                SetGcs(c, "1", feb, "set_spc")
+                Assert.Equal(CStr(feb), picked(c))
+                c.Dispose()
+            End Sub)
+        Sql("DELETE FROM goods_cat_2")
+    End Sub
+
+    <Fact>
     Public Sub CategoriesAndStaffAreListedAndTheirChangesAreTrialOnly()
         LoggedIn()
         Menu("Menu_goods_cat")

@@ -132,6 +132,7 @@ Public Class Form_goods_cat_main
 
         Dim Form_gcm_mdi As New Form_gcm_mdi
         Form_gcm_mdi.ShowDialog()
+        Form_gcm_mdi.Dispose()
     End Sub
 
 
@@ -156,6 +157,7 @@ Public Class Form_goods_cat_main
     End Sub
 
     Private Sub DataGridView_gcm_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_gcm.CellClick
+        If DataGridView_gcm.CurrentRow Is Nothing Then Exit Sub '空表時沒有目前列
         Dim row_idx As Object = DataGridView_gcm.CurrentRow.Index
         Dim now_row As Object = DataGridView_gcm.DataSource.Rows(row_idx)
         NOW_ca_sn = CInt(now_row("ca_sn"))

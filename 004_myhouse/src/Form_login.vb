@@ -76,7 +76,7 @@ Public Class Form_login
         Dim a
         Dim filter_result
         For Each a In Menu_info
-            filter_result = Filter(Uplist, a.key, True, CompareMethod.Text)
+            filter_result = Array.FindAll(Uplist, Function(p) StrComp(p, a.key, CompareMethod.Text) = 0)
             If filter_result.Length > 0 Then
                 Power_info.Item(a.key) = True
             Else

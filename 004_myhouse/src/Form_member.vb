@@ -104,6 +104,7 @@ Public Class Form_member
         End If
         Dim Form_member_mdi_ As New Form_member_mdi
         Form_member_mdi_.ShowDialog()
+        Form_member_mdi_.Dispose()
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click

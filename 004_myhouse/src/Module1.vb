@@ -104,8 +104,9 @@ Public Function SetGcmSel(ByVal A1Obj, ByVal DefData, ByVal mode)
     Acount = GcmData.count
     A1Obj.Items.clear
     If mode = "set_spc" Then
-        ' With "set_spc", a blank entry with key 0 goes first.
+        ' With "set_spc", a blank entry with key 0 goes first, and the entries count from 1.
         A1Obj.Items.Add(New MyChkbItem(0, ""))
+        i = 1
     end if
     If Acount > 0 Then
         For Each vv In GcmData
@@ -154,6 +155,7 @@ Public Function SetGcs(ByVal A1Obj2, ByVal SelectKey, ByVal DefData, ByVal mode)
     A1Obj2.Items.clear
     If mode = "set_spc" Then
         A1Obj2.Items.Add(New MyChkbItem(0, ""))
+        i = 1
     end if
     acount=dic_sub.count
     If acount > 0 Then
@@ -276,30 +278,35 @@ Public Function MyDraw(ByVal obj As Object, ByVal e As System.Drawing.Printing.P
                 Dim Cb As New Bitmap(child.Width, child.Height)
                 child.DrawToBitmap(Cb, New System.Drawing.Rectangle(0, 0, child.Width, child.Height))
                 G.DrawImage(Cb, child.Left, child.Top)
+                Cb.Dispose()
             Next
         End Using
         e.Graphics.DrawImage(Bo, ppb.left, ppb.top)
+        Bo.Dispose()
     ElseIf TypeOf (obj) Is System.Windows.Forms.GroupBox Then
         Dim group As New System.Windows.Forms.GroupBox
         group = CType(obj, System.Windows.Forms.GroupBox)
         Bo = New Bitmap(group.Width, group.Height)
         obj.DrawToBitmap(Bo, New System.Drawing.Rectangle(0, 0, group.Width, group.Height))
         e.Graphics.DrawImage(Bo, ppb.left, ppb.top)
+        Bo.Dispose()
     Else
         ' Any other control is drawn as text only, and it must expose TextAlign or the late-bound
         ' call fails.
         Dim strFormat As New System.Drawing.StringFormat, aa
+        Dim br As New System.Drawing.SolidBrush(obj.ForeColor)
 
         aa = obj.Location.x
         If obj.TextAlign = System.Drawing.ContentAlignment.MiddleCenter Then
             strFormat.Alignment = System.Drawing.StringAlignment.Center
-            e.Graphics.DrawString(obj.Text, obj.Font, New System.Drawing.SolidBrush(obj.ForeColor), pp, strFormat)
+            e.Graphics.DrawString(obj.Text, obj.Font, br, pp, strFormat)
         ElseIf obj.TextAlign = System.Drawing.ContentAlignment.MiddleRight Then
             strFormat.Alignment = System.Drawing.StringAlignment.Far
-            e.Graphics.DrawString(obj.Text, obj.Font, New System.Drawing.SolidBrush(obj.ForeColor), ppb, strFormat)
+            e.Graphics.DrawString(obj.Text, obj.Font, br, ppb, strFormat)
         Else
-            e.Graphics.DrawString(obj.Text, obj.Font, New System.Drawing.SolidBrush(obj.ForeColor), ppb, strFormat)
+            e.Graphics.DrawString(obj.Text, obj.Font, br, ppb, strFormat)
         End If
+        br.Dispose()
     end if
     Return ""
 End Function

@@ -57,8 +57,8 @@ Module Module_other
         If data_index.count > 0 Then
             For Each key_val As Object In data_index
                 A1Obj2.Items.Add(New MyChkbItem(key_val.key, key_val.value))
-                ' Offset by one to step past the blank first entry.
-                If key_val.key = DefData Then defSelectIndex = index_count + 1
+                ' Offset by one to step past the blank first entry of "set_spc".
+                If key_val.key = DefData Then defSelectIndex = index_count + If(mode = "set_spc", 1, 0)
                 index_count += 1
             Next
         End If
