@@ -130,13 +130,19 @@ Public Class BookTests
         LoggedIn()
         Sql("INSERT INTO cust (ct_name) VALUES ('Picker')")
         Sql("INSERT INTO goods_cat_2 (ca_sn, c2_idx, c2_name) VALUES (1, 1, 'Jan'), (1, 2, 'Feb')")
-        Dim tenant = Sql("SELECT max(ct_sn) FROM cust"), feb = Sql("SELECT max(c2_sn) FROM goods_cat_2")
+        Sql("INSERT INTO house (he_idx, he_name) VALUES ('9', 'Picked')")
+        Dim tenant = Sql("SELECT max(ct_sn) FROM cust"), feb = Sql("SELECT max(c2_sn) FROM goods_cat_2"), house = Sql("SELECT max(he_sn) FROM house")
         Dim picked = Function(c As ComboBox) CType(c.SelectedItem, MyChkbItem)?.value
         Run(Sub()
                 Dim c As New ComboBox
                 SetCust(c, "", "init")
                 SetCust(c, tenant, "")
                 Assert.Equal(CStr(tenant), picked(c))
+                Module_other.SetComboBoxHoues(c, "", "init")
+                Module_other.SetComboBoxHoues(c, house, "set_spc")
+                Assert.Equal(CStr(house), picked(c))
+                Module_other.SetComboBoxIO(c, "2", 1, "set_spc", New RadioButton)
+                Assert.Equal("2", picked(c))
                 SetGcmSel(c, "", "init")
                 SetGcmSel(c, 2, "set_spc")
                 Assert.Equal("2", picked(c))
@@ -146,6 +152,7 @@ Public Class BookTests
                 c.Dispose()
             End Sub)
         Sql("DELETE FROM goods_cat_2")
+        Sql("DELETE FROM house WHERE he_name='Picked'")
     End Sub
 
     <Fact>

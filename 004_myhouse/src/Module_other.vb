@@ -103,8 +103,8 @@ Module Module_other
         If data_index.count > 0 Then
             For Each key_val As Object In data_index
                 A1Obj2.Items.Add(New MyChkbItem(key_val.key, key_val.value))
-                ' Unlike the customer list, this index counts only data entries.
-                If DefData = key_val.key Then defSelectIndex = index_count
+                ' As in the customer list, the blank first entry of "set_spc" is stepped past.
+                If DefData = key_val.key Then defSelectIndex = index_count + If(mode = "set_spc", 1, 0)
                 index_count += 1
             Next
         End If
@@ -158,7 +158,7 @@ Module Module_other
             For Each key_val As Object In data_index
                 A1Obj2.Items.Add(New MyChkbItem(key_val.key, key_val.value))
                 If DefData = key_val.key Then
-                    defSelectIndex = index_count
+                    defSelectIndex = index_count + If(mode = "set_spc", 1, 0)
                     ' The radio button is only ever checked here, on a DefData match, and never
                     ' unchecked.
                     RadioButtonObj.checked = True
