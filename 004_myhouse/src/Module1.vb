@@ -104,10 +104,10 @@ Public Function SetGcmSel(ByVal A1Obj, ByVal DefData, ByVal mode)
     Acount = GcmData.count
     A1Obj.Items.clear
     If mode = "set_spc" Then
-        ' With "set_spc", a blank entry with key 0 goes first, and the entries count from 1.
+        ' With "set_spc", a blank entry with key 0 goes first.
         A1Obj.Items.Add(New MyChkbItem(0, ""))
-        i = 1
     end if
+    i = A1Obj.Items.Count ' the entries' indexes start after the blank of "set_spc"
     If Acount > 0 Then
         For Each vv In GcmData
             A1Obj.Items.Add(New MyChkbItem(vv.key, vv.value))
@@ -155,8 +155,8 @@ Public Function SetGcs(ByVal A1Obj2, ByVal SelectKey, ByVal DefData, ByVal mode)
     A1Obj2.Items.clear
     If mode = "set_spc" Then
         A1Obj2.Items.Add(New MyChkbItem(0, ""))
-        i = 1
     end if
+    i = A1Obj2.Items.Count ' the entries' indexes start after the blank of "set_spc"
     acount=dic_sub.count
     If acount > 0 Then
         For Each vv In dic_sub

@@ -54,11 +54,11 @@ Module Module_other
         A1Obj2.Items.clear()
         ' "set_spc" puts a blank entry with value "0" at index 0.
         If mode = "set_spc" Then A1Obj2.Items.Add(New MyChkbItem(0, ""))
+        index_count = A1Obj2.Items.Count ' the entries' indexes start after the blank of "set_spc"
         If data_index.count > 0 Then
             For Each key_val As Object In data_index
                 A1Obj2.Items.Add(New MyChkbItem(key_val.key, key_val.value))
-                ' Offset by one to step past the blank first entry of "set_spc".
-                If key_val.key = DefData Then defSelectIndex = index_count + If(mode = "set_spc", 1, 0)
+                If key_val.key = DefData Then defSelectIndex = index_count
                 index_count += 1
             Next
         End If
@@ -100,11 +100,11 @@ Module Module_other
         Dim index_count As Object = 0
         A1Obj2.Items.clear()
         If mode = "set_spc" Then A1Obj2.Items.Add(New MyChkbItem(0, ""))
+        index_count = A1Obj2.Items.Count ' the entries' indexes start after the blank of "set_spc"
         If data_index.count > 0 Then
             For Each key_val As Object In data_index
                 A1Obj2.Items.Add(New MyChkbItem(key_val.key, key_val.value))
-                ' As in the customer list, the blank first entry of "set_spc" is stepped past.
-                If DefData = key_val.key Then defSelectIndex = index_count + If(mode = "set_spc", 1, 0)
+                If DefData = key_val.key Then defSelectIndex = index_count
                 index_count += 1
             Next
         End If
@@ -154,11 +154,12 @@ Module Module_other
         Dim index_count As Object = 0
         A1Obj2.Items.clear()
         If mode = "set_spc" Then A1Obj2.Items.Add(New MyChkbItem(0, ""))
+        index_count = A1Obj2.Items.Count ' the entries' indexes start after the blank of "set_spc"
         If data_index.count > 0 Then
             For Each key_val As Object In data_index
                 A1Obj2.Items.Add(New MyChkbItem(key_val.key, key_val.value))
                 If DefData = key_val.key Then
-                    defSelectIndex = index_count + If(mode = "set_spc", 1, 0)
+                    defSelectIndex = index_count
                     ' The radio button is only ever checked here, on a DefData match, and never
                     ' unchecked.
                     RadioButtonObj.checked = True
