@@ -31,10 +31,9 @@ Public Class sqLiteCpu
             'Open Database
             conn.Open()  '連線資料庫
             If _isCreate = 1 Then
-                Dim SCHEMA_ As Object
                 trans = conn.BeginTransaction()
-                SCHEMA_ = New SqlSchema(Me)
-                If SCHEMA_.SchemaRS = True Then
+                Dim schema As New SqlSchema(Me)
+                If schema.SchemaRS = True Then
                     trans.Commit()
                 Else
                     trans.Rollback()
@@ -58,9 +57,9 @@ Public Class sqLiteCpu
         '執行離開時要執行的動作  建立一個東西用完以後要清除的程式可以寫在下面
         Return True
     End Function
-    ''' <param name="SucStr">sql語法 </param>
+    ''' <param name="SqlStr">sql語法 </param>
     ''' <param name="mode">'ex:"insert"  需要跟table欄位相同
-    '''     insert時SucStr為obj:
+    '''     insert時SqlStr為obj:
     '''     Dim insert_data =  New Dictionary(Of String ,Object)
     '''     insert_data("TABLE")="table_tpre"
     '''     insert_data("利潤")=900
@@ -80,11 +79,11 @@ Public Class sqLiteCpu
     ''' If pObj = 2 Then '如果沒有這欄位<br>
     '''    'pass<br>
     ''' End If</param>
-    Function query_SQL(SucStr, mode, ret) '(字串, 搜尋類型,當有問題時如何處理)
-        Dim ds As Object
+    Function query_SQL(SqlStr, mode, ret) '(字串, 搜尋類型,當有問題時如何處理)
+        Dim cmd As Object
         Dim rdr As SQLiteDataReader = Nothing
         Dim _tmp As Object = ""
-        Dim sql As Object = SucStr '放現在的sql字串
+        Dim sql As Object = SqlStr '放現在的sql字串
         Dim data_dic As New Dictionary(Of String, Object) '資料暫存
         Dim row_dic As Dictionary(Of String, String)
         Dim sql_val As Object = ""  '資料暫存
@@ -95,13 +94,13 @@ Public Class sqLiteCpu
                 Dim s_adapter As Object = New SQLiteDataAdapter(sql, conn)
                 Return s_adapter
             ElseIf (mode.ToLower() = "all") Then
-                Dim k As Object = 0, i As Object = 0, xx As Object = 0
-                ds = New SQLiteCommand(sql, conn)
-                rdr = ds.ExecuteReader
-                xx = rdr.FieldCount
+                Dim k As Object = 0, i As Object = 0, fieldCount As Object = 0
+                cmd = New SQLiteCommand(sql, conn)
+                rdr = cmd.ExecuteReader
+                fieldCount = rdr.FieldCount
                 While rdr.Read
                     row_dic = New Dictionary(Of String, String)
-                    For i = 0 To xx - 1
+                    For i = 0 To fieldCount - 1
                         curRowKey = rdr.GetName(i)
                         Try
                             sql_val = rdr.Item(curRowKey)
@@ -114,36 +113,35 @@ Public Class sqLiteCpu
                     row_dic = Nothing
                     k += 1
                 End While
-                ds.Dispose()
+                cmd.Dispose()
                 Return data_dic
             ElseIf (mode.ToLower() = "one") Then
-                ds = New SQLiteCommand(sql, conn)
-                rdr = ds.ExecuteReader()
+                cmd = New SQLiteCommand(sql, conn)
+                rdr = cmd.ExecuteReader()
                 If rdr.HasRows Then
                     rdr.Read()
                     Try
                         If IsDBNull(rdr.Item(0)) Then
                             _tmp = Nothing
-                            GoTo ReadEnd
+                        Else
+                            _tmp = rdr.Item(0)
                         End If
-                        _tmp = rdr.Item(0)
                     Catch ex As Exception
                         _tmp = Nothing
                     End Try
-ReadEnd:
                 Else
                     _tmp = Nothing
                 End If
-                ds.Dispose()
+                cmd.Dispose()
                 Return _tmp
             ElseIf ((mode.ToLower() = "insert") OrElse (mode.ToLower() = "replace")) Then   '"insert into t_orderinfo ( ORDID_i ) values (@ORDID_i)"
                 Dim ColumnsArray As New List(Of String)
                 Dim Vals As New List(Of String)
-                If Not SucStr.ContainsKey("TABLE") Then
+                If Not SqlStr.ContainsKey("TABLE") Then
                     MsgBox("沒有傳入TABLE")
                 End If
-                sql = mode & " INTO " & SucStr("TABLE")
-                For Each k As Object In SucStr
+                sql = mode & " INTO " & SqlStr("TABLE")
+                For Each k As Object In SqlStr
                     If k.Key <> "TABLE" Then
                         ColumnsArray.Add(k.Key)
                         Vals.Add(k.Value)
@@ -152,15 +150,15 @@ ReadEnd:
                 sql &= "(" & String.Join(",", ColumnsArray.ToArray) & ")"
                 sql &= " VALUES (" & String.Join(",", Vals.ToArray) & ")"
 
-                ds = New SQLiteCommand(sql, conn)
-                ds.ExecuteNonQuery()
+                cmd = New SQLiteCommand(sql, conn)
+                cmd.ExecuteNonQuery()
                 '取回插入的ID
                 LAST_ID = getLastID()
-                ds.Dispose()
+                cmd.Dispose()
             Else
-                ds = New SQLiteCommand(sql, conn)
-                ds.ExecuteNonQuery()
-                ds.Dispose()
+                cmd = New SQLiteCommand(sql, conn)
+                cmd.ExecuteNonQuery()
+                cmd.Dispose()
             End If
         Catch th As System.Data.SQLite.SQLiteException
             If (ret = MsgBoxResult.Yes) Then
@@ -260,7 +258,7 @@ ReadEnd:
         Dim stackStr As Object = Environment.StackTrace
         Dim arr As Object = stackStr.Split(vbLf)
         Console.WriteLine("呼叫處:" & arr(3))
-        Dim showstr As Object = "", objpac As New Dictionary(Of String, Object), objparr(list.Length) As Object
+        Dim showstr As Object = "", objparr(list.Length) As Object
         For i As Integer = 0 To list.Length - 1
             objparr(i) = list(i)
             showstr &= "{" & i & "},"
