@@ -2,11 +2,10 @@ Imports System.Data.SQLite
 Public Class SqlSchema
     Private DataPath = "./Data/"
     Dim objSQL
-    Dim SpcMyTables As New Dictionary(Of String, Object) From {
-    }
+    Dim SpcMyTables As New Dictionary(Of String, Object)
     Public SchemaRS As Boolean = False
-    Sub New(ByVal sqliteConn)
-        objSQL = sqliteConn
+    Sub New(ByVal sqlObj)
+        objSQL = sqlObj
         init()
     End Sub
     Private Function init()
@@ -18,16 +17,14 @@ Public Class SqlSchema
     End Function
     Private Function Run()
         ''构建不存在的数据表
-        Dim CloneSpcMyTables As New Dictionary(Of String, Object) From {
-        }
         Dim HaveOtherTable = 0
         Dim Result
         For Each key As Object In SpcMyTables
             If objSQL.IsTableExist(key.key) = 0 Then
                 ' Each table's script file is named after the table, with no extension.
-                Dim ReadAllText = My.Computer.FileSystem.ReadAllText(DataPath & key.key)
-                Dim value = Split(ReadAllText, ";")
-                For Each item As Object In value
+                Dim script = My.Computer.FileSystem.ReadAllText(DataPath & key.key)
+                Dim statements = Split(script, ";")
+                For Each item As Object In statements
                     Result = objSQL.query_SQL(item, "", MsgBoxResult.No)
                     ' The first failed statement ends the run with SchemaRS False, skipping later
                     ' tables and the shared script.
@@ -42,9 +39,9 @@ Public Class SqlSchema
         ' The shared script runs on every start, whether or not a table was created above.
         HaveOtherTable = 1
         If HaveOtherTable > 0 Then
-            Dim ReadAllText = My.Computer.FileSystem.ReadAllText(DataPath & "other")
-            Dim value = Split(ReadAllText, ";")
-            For Each item As Object In value
+            Dim script = My.Computer.FileSystem.ReadAllText(DataPath & "other")
+            Dim statements = Split(script, ";")
+            For Each item As Object In statements
                 ' Splitting on semicolons leaves an empty piece after the last statement; it is
                 ' skipped.
                 If item <> "" Then

@@ -16,7 +16,7 @@ Public Class _PelratecConfig 'LOCALDB 設定檔
 
     Public Sub New(PelratecUtilObj, sqlObj)
 
-        Dim IPObj
+        Dim NicObj
         Dim tmpdata
         Dim RetObj
         Dim SET_LANGV
@@ -28,19 +28,19 @@ Public Class _PelratecConfig 'LOCALDB 設定檔
         ConfigTab = "myconfig"
         ' Rows must be cached before the invoice lookups below read them through get_config.
         reget_config("", "")
-        Dim Macx = ""
+        Dim MacAddr = ""
 
 
         ' Takes the first interface with a non-empty hardware address; if none has one, MAC stays
         ' empty and the invoice keys below start with "_".
-        For Each IPObj In System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
+        For Each NicObj In System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
 
-            Macx = IPObj.GetPhysicalAddress.ToString
-            If Macx <> "" Then
+            MacAddr = NicObj.GetPhysicalAddress.ToString
+            If MacAddr <> "" Then
                 Exit For
             End If
         Next
-        TmpTo_config("MAC", Macx)
+        TmpTo_config("MAC", MacAddr)
 
 
 
@@ -56,14 +56,14 @@ Public Class _PelratecConfig 'LOCALDB 設定檔
         Try '列印抬頭
             ' Per-machine key, e.g. MAC 001A2B3C4D5E gives "001A2B3C4D5E_INVOICE_PRINT_TITLE", so
             ' each machine keeps its own print title.
-            tmpdata = Macx & "_INVOICE_PRINT_TITLE"
+            tmpdata = MacAddr & "_INVOICE_PRINT_TITLE"
             TmpTo_config("INVOICE_PRINT_TITLE", get_config(tmpdata, "cont1"))
         Catch ex As Exception
             TmpTo_config("INVOICE_PRINT_TITLE", "")
         End Try
 
         Try '列印住址
-            tmpdata = Macx & "_INVOICE_PRINT_ADD"
+            tmpdata = MacAddr & "_INVOICE_PRINT_ADD"
             TmpTo_config("INVOICE_PRINT_ADD", get_config(tmpdata, "cont1"))
         Catch ex As Exception
             TmpTo_config("INVOICE_PRINT_ADD", "")
@@ -115,13 +115,13 @@ Public Class _PelratecConfig 'LOCALDB 設定檔
     '更新設定檔
     Public Function replace_config_sp(DatObj)
         Dim skey, item
-        Dim sqlCmd = Nothing
+        Dim RetObj = Nothing
         Dim setSql = ""
         Try
             skey = Trim(DatObj("id"))
         Catch ex As Exception
             MsgBox(LANGDATA("PARERR"))
-            Return sqlCmd
+            Return RetObj
         End Try
         For Each item In DatObj
             setSql = setSql & LCase(item.key) & " = '" & Replace(item.value, "'", "''") & "',"
@@ -133,11 +133,11 @@ Public Class _PelratecConfig 'LOCALDB 設定檔
             setSql = setSql & " , mdi_date=" & objSQL.check_text(_MyToDayObj("main"))
             setSql = setSql & " , mdi_no =" & MEMBER_INFO("SN")
 
-            If TypeOf objSQL.query_SQL(setSql, "", MsgBoxResult.No) Is Exception Then Return sqlCmd
-            sqlCmd = True
+            If TypeOf objSQL.query_SQL(setSql, "", MsgBoxResult.No) Is Exception Then Return RetObj
+            RetObj = True
             Data(skey) = DatObj
         End If
-        Return sqlCmd
+        Return RetObj
     End Function
 
     Public Function replace_config(DatObj)
