@@ -7,7 +7,7 @@ Public Class Form_AU
     Dim updateHost As String = "http://"
     Dim webRs, exeStr, tarVer, RunExeStr As String
     Dim Tick_flag = 0
-    Private Sub Form_main_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_AU_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         If Not My.Computer.Network.IsAvailable Then
             ''網路不通
             MsgBox("無法進行更新,請確認網路連線是否正常!")
@@ -49,10 +49,9 @@ Public Class Form_AU
         Timer1.Start()
     End Sub
     Private Function myFileTran()
-        Dim vin As String
-        vin = savePath & exeStr & "_" & webRs & ".zip"
-        address = updateHost & vin
-        fileCpu.DownloadFileAsync(New Uri(address), vin)
+        Dim zipPath As String = savePath & exeStr & "_" & webRs & ".zip"
+        address = updateHost & zipPath
+        fileCpu.DownloadFileAsync(New Uri(address), zipPath)
         Return ""
     End Function
     Private Function openExe(ByVal tarExe)
@@ -86,12 +85,8 @@ Public Class Form_AU
     Private Function runUpdFile()
         Dim FS As Object
         FS = CreateObject("Scripting.FileSystemObject")
-        Dim xFile As Object, rFile As String
-        xFile = savePath & exeStr & "_" & webRs & ".zip"
-        rFile = xFile
-        xFile = Nothing
-        xFile = IO.Directory.Exists(savePath & exeStr)
-        If xFile Then
+        Dim rFile As String = savePath & exeStr & "_" & webRs & ".zip"
+        If IO.Directory.Exists(savePath & exeStr) Then
             FS.DeleteFolder(savePath & exeStr)
         End If
         Try
@@ -118,8 +113,7 @@ Public Class Form_AU
         Label_runing.Text = "檔案更新...."
         Try
             MyDelay(800)
-            xFile = IO.Directory.GetDirectories(savePath & exeStr)
-            If xFile.Length > 0 Then
+            If IO.Directory.GetDirectories(savePath & exeStr).Length > 0 Then
                 FS.CopyFolder(savePath & exeStr & "/*.*", "./")
             End If
             FS.Copyfile(savePath & exeStr & "/*.*", "./")
@@ -149,7 +143,7 @@ Public Class Form_AU
             Me.Close()
         End If
     End Sub
-    Private Sub P1(ByVal sender As System.Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles fileCpu.DownloadProgressChanged
+    Private Sub DownloadProgressChanged(ByVal sender As System.Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles fileCpu.DownloadProgressChanged
         Label_runing.Text = "下載更新檔......." & "(" & e.BytesReceived & " Byte)"
         ProgressBar_run.Value = e.ProgressPercentage
         Label_ProgressBar_run.Text = e.ProgressPercentage & " %"
