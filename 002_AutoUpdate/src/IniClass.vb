@@ -10,7 +10,7 @@ Public Class IniClass
     ''' <summary>
     ''' Values longer than this buffer are cut short by GetPrivateProfileString.
     ''' </summary>
-    Private nSize As UInt32 = Convert.ToUInt32(512)
+    Private nSize As UInt32 = 512
     Private sinifilename As String
     Public Sub New(ByVal IniFile)
         ' An empty file name ends the whole process after the message.
@@ -23,18 +23,16 @@ Public Class IniClass
     End Sub
 
     Public Function GetIniValue(ByVal sSection As String, ByVal sKey As String)
-        Dim res As Object
         Dim s As New System.Text.StringBuilder(512)
         ' A missing section or key gives an empty string.
         lReturnLen = GetPrivateProfileString(sSection, sKey, "", s, nSize, sinifilename)
-        res = s.ToString()
-        Return res
+        Return s.ToString()
     End Function
 
     Public Function MdiIniValue(ByVal sSection As String, ByVal sKey As String, ByVal sValue As String)
         Dim s As New System.Text.StringBuilder(512)
 
-        s = s.Append(sValue)
+        s.Append(sValue)
         ' The API's result is not checked. This method always returns "".
         lReturnLen = WritePrivateProfileString(sSection, sKey, s, sinifilename)
 

@@ -14,27 +14,26 @@ Module Module1
     ''' Returns the first non-empty hardware address in enumeration order, or an empty string if no
     ''' adapter has one.
     ''' </summary>
-    Public Function getMAc()
-        Dim i, pac
-        pac = ""
-        For Each i In System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
-            pac = i.GetPhysicalAddress().ToString()
-            If pac <> "" Then Exit For
+    Public Function getMac()
+        Dim nic, mac
+        mac = ""
+        For Each nic In NetworkInterface.GetAllNetworkInterfaces()
+            mac = nic.GetPhysicalAddress().ToString()
+            If mac <> "" Then Exit For
         Next
-        Return pac
+        Return mac
     End Function
 
     Public Function Tdebug_show(ParamArray list As Object()) As Object
         Dim bmsg As Object = ""
-        Dim op = New Dictionary(Of String, Object)
         Dim oArry() As Object
         ReDim oArry(list.Length)
 
         For i As Integer = 0 To list.Length - 1
-            oArry(i) = list.GetValue(i)
+            oArry(i) = list(i)
             ' Builds a format string with one placeholder per argument, e.g. three arguments give
             ' "{0},{1},{2}".
-            bmsg = bmsg & "{" & CStr(i) & "},"
+            bmsg = bmsg & "{" & i & "},"
         Next
         bmsg = Mid(bmsg, 1, Math.Max(Len(bmsg) - 1, 0))
         Console.WriteLine(bmsg, oArry)
@@ -53,16 +52,14 @@ Module Module1
     End Sub
 
     Public Function myGetWeb(ByVal str, ByVal retFlag)
-        Dim ret = ""
         Dim ObjReq As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(str), System.Net.HttpWebRequest)
         Dim ObjResp As System.Net.HttpWebResponse = CType(ObjReq.GetResponse(), System.Net.HttpWebResponse)
         Dim objSr As StreamReader = New StreamReader(ObjResp.GetResponseStream(), System.Text.Encoding.GetEncoding("utf-8"))
-        Dim tmp = (objSr.ReadToEnd())
+        Dim tmp = objSr.ReadToEnd()
         objSr.Close()
         ObjReq = Nothing
         ObjResp = Nothing
-        ret = tmp
-        Return ret
+        Return tmp
     End Function
 
     ''' <summary>
@@ -71,12 +68,9 @@ Module Module1
     ''' </summary>
     Public Function ChkNews(ByVal sMode)
         Dim retStat = "-1"
-        Dim retMsg = ""
         If Not My.Computer.Network.IsAvailable Then Return 0
 
-
-        Dim ooIniInfo = New IniClass(".\au.ini")
-        Dim sURL As String = "http://" & ooIniInfo.GetIniValue("DATA", "HOST") & ooIniInfo.GetIniValue("DATA", "WEBPARAM") & ".php"
+        Dim sURL As String = "http://" & oIniInfo.GetIniValue("DATA", "HOST") & oIniInfo.GetIniValue("DATA", "WEBPARAM") & ".php"
         Dim sPara, jobj, sStatus, sMsg
         sPara = "?cmd=chkNews&proj=" & sMode
         jobj = Nothing
@@ -85,7 +79,7 @@ Module Module1
             ' missing file throws and yields "-1".
             Dim binPath = Application.StartupPath + "\" & sMode.ToLower & ".exe"
             Dim version = Diagnostics.FileVersionInfo.GetVersionInfo(binPath).FileVersion.ToString()
-            sURL = sURL & sPara : sPara = "&ver=" & version : sURL = sURL & sPara
+            sURL = sURL & sPara & "&ver=" & version
             Dim retJsonVal = myGetWeb(sURL, 0)
             jobj = JsonConvert.DeserializeObject(retJsonVal)
             sStatus = jobj("stat").ToString
