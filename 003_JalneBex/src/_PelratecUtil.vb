@@ -86,10 +86,10 @@ Public Class _PelratecUtil
         DriveTag = ClassName & ".Tag=""\\\\.\\PHYSICALDRIVE" & DrvIdx & """"
         ReturnMsg = objWMI.InstancesOf(ClassName)(DriveTag).SerialNumber.ToString().Trim()
         Marshal.ReleaseComObject(objWMI)
-        Return (ReturnMsg)
+        Return ReturnMsg
     End Function
     Public Function getCrc32(ByVal str As String)
-        Return (myCrc32.ComputeChecksum(Encoding.UTF8.GetBytes(str)).ToString)
+        Return myCrc32.ComputeChecksum(Encoding.UTF8.GetBytes(str)).ToString
     End Function
     Function getMd5Hash(ByVal input As String) As String
 
@@ -151,15 +151,15 @@ Public Class _PelratecUtil
     End Function
     '2015/12/27 刪除了舊的 , 將新的草擬方案(magic)改成正式的, 方便從 log file 中找到當初的方法
     Public Function my_cod64V3(ByVal str, ByVal cmd)
-        Static shards As New Dictionary(Of String, String)() '亂碼對照表建立 Ascii control code
+        Static swapChars As New Dictionary(Of String, String)() '亂碼對照表建立 Ascii control code
         Dim retStr = Nothing
         Dim chkLen, mLen, mNum, dataLen, byteLen, kv
-        If shards.Count = 0 Then '亂碼對照表
+        If swapChars.Count = 0 Then '亂碼對照表
             ' None of @, ~ or : occurs in Base64 output, so undoing the swaps on decode cannot hit
             ' a genuine character.
-            shards.Add("+", "@")
-            shards.Add("-", "~")
-            shards.Add("=", ":")
+            swapChars.Add("+", "@")
+            swapChars.Add("-", "~")
+            swapChars.Add("=", ":")
         End If
         If Trim(str) = "" Then Return retStr '傳入變數空白不處理
         Dim code_type = "utf-8"
@@ -180,7 +180,7 @@ Public Class _PelratecUtil
             ' A length mismatch or a parse failure returns Nothing. If the Base64 step itself
             ' fails, DecodeBase64 hands back its input unchanged.
             If dataLen <> byteLen Then Return retStr '檢查長度是否有錯誤
-            For Each kv In shards
+            For Each kv In swapChars
                 mNum = Replace(mNum, kv.value, kv.key)
             Next
             mNum = StrReverse(mNum)
@@ -189,7 +189,7 @@ Public Class _PelratecUtil
             mNum = EncodeBase64(code_type, Trim(str))
             byteLen = Encoding.GetEncoding(code_type).GetBytes(mNum).length
             mLen = Hex(byteLen) : chkLen = Convert.ToString(Len(mLen), 16).PadLeft(2, "0"c) '取得長度並轉換保留2位數
-            For Each kv In shards
+            For Each kv In swapChars
                 mNum = Replace(mNum, kv.key, kv.value)
             Next
             mNum = StrReverse(mNum)
@@ -248,12 +248,12 @@ Public Class _PelratecUtil
         Dim oIniInfo_au = New IniClass(".\au.ini")
         Dim myHost = "http://" & oIniInfo_au.GetIniValue("DATA", "HOST")
         Dim fileName = oIniInfo_au.GetIniValue("DATA", "TARPROG")
-        Dim existFileA = sPath & "\" & fileName & ".exe"
+        Dim existFile = sPath & "\" & fileName & ".exe"
         Dim myWebLink As String = myHost & oIniInfo_au.GetIniValue("DATA", "WEBPARAM") & ".php"
         Dim nowVer, netVer
         nowVer = ""
         Try
-            nowVer = FileVersionInfo.GetVersionInfo(existFileA).FileVersion.ToString
+            nowVer = FileVersionInfo.GetVersionInfo(existFile).FileVersion.ToString
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -269,7 +269,6 @@ Public Class _PelratecUtil
         Return retMsg
     End Function
     Public Function myGetWeb(ByVal str, ByVal retFlag)
-        Dim ret = ""
         Dim req As System.Net.HttpWebRequest, res As System.Net.HttpWebResponse
         req = System.Net.WebRequest.Create(str)
         ' GetResponse throws for error status codes. The body is always read as UTF-8.
@@ -277,8 +276,7 @@ Public Class _PelratecUtil
         Dim sr As New System.IO.StreamReader(res.GetResponseStream, System.Text.Encoding.GetEncoding("utf-8"))
         Dim m_html As String = sr.ReadToEnd
         sr.Close() : req = Nothing : res = Nothing
-        ret = m_html
-        Return ret
+        Return m_html
     End Function
     ''' <summary>
     ''' bNum picks a bit from the left, where 1 is the most significant. 0 becomes 1 and values over
@@ -298,7 +296,7 @@ Public Class _PelratecUtil
     ''' </summary>
     Public Function AxBin(ByVal byteBin As Byte) As String
         Dim Bin As String = ""
-        Dim BinD As Double : BinD = byteBin
+        Dim BinD As Double = byteBin
         Do
 
             Bin = (BinD And 1) & Bin
@@ -312,14 +310,10 @@ Public Class _PelratecUtil
         AxBin = Bin
     End Function
     Function myRandom(ByVal iMin, ByVal iMax)
-        Dim retValue = 0
         ' Each call seeds a new Random from the clock, so calls close together can return the same
         ' value. iMax is exclusive.
         Dim myRandomNew As New Random
-        Dim intoutput = 0
-        intoutput = myRandomNew.Next(iMin, iMax)
-        retValue = intoutput
-        Return retValue
+        Return myRandomNew.Next(iMin, iMax)
     End Function
     Public Function myShowErr(ByVal e)
         Dim msg As String = ""
@@ -343,22 +337,20 @@ Public Class _PelratecUtil
 
     '刪除檔案
     '2013/04/02
-    Public Function TdelFile(ByVal fileNmae)
-        Dim strData = ""
-        If File.Exists(fileNmae) Then File.Delete(fileNmae)
-        Return strData
+    Public Function TdelFile(ByVal fileName)
+        If File.Exists(fileName) Then File.Delete(fileName)
+        Return ""
     End Function
 
     '讀取檔案
     '2012/12/06
     '修改為 unicode
-    Public Function TreadFile(ByVal fileNmae, ByVal addMode)
+    Public Function TreadFile(ByVal fileName, ByVal addMode)
         Dim strData = ""
         Try
-            Dim sr As New StreamReader(fileNmae.ToString)
             Dim strMate As String
             'using 方法可以自動釋放記憶體
-            Using reader As StreamReader = sr
+            Using reader As New StreamReader(fileName.ToString)
                 Do
                     strMate = reader.ReadLine
                     ' Lines are joined without separators, so line breaks are lost. On error the
@@ -373,15 +365,15 @@ Public Class _PelratecUtil
     End Function
     '寫入檔案
     '2013/03/26
-    Public Function TwriteFile(ByVal fileNmae, ByVal str, ByVal addMode)
+    Public Function TwriteFile(ByVal fileName, ByVal str, ByVal addMode)
         Dim sw As StreamWriter
         ' Mode 1 appends an "err:" entry. Any other value overwrites the file with a "start"
         ' entry. Each entry is preceded by a timestamp line.
         If Val(addMode) = 1 Then
-            sw = File.AppendText(fileNmae)
+            sw = File.AppendText(fileName)
             sw.WriteLine(DateAndTime.Now) : sw.WriteLine("err:" & str)
         Else
-            sw = File.CreateText(fileNmae)
+            sw = File.CreateText(fileName)
             sw.WriteLine(DateAndTime.Now) : sw.WriteLine("start....." & str)
         End If
         sw.Flush() : sw.Close()
@@ -394,7 +386,7 @@ Public Class _PelratecUtil
     Public Function ChkNews(ByVal sMode)
         ' The return is 0 when offline or there is no news, 1 after showing the news dialog, and
         ' -1 on any error.
-        Dim retFlag As Integer = -1, nowVer, myVerLink, netVer
+        Dim retFlag As Integer = -1, nowVer, myVerLink, sStatus
         Dim msgContent = ""
         If My.Computer.Network.IsAvailable = False Then Return 0
         Dim oIniInfo_au = New IniClass(".\au.ini")
@@ -407,13 +399,11 @@ Public Class _PelratecUtil
         Try
             Dim projBinFile = Application.StartupPath & "\" & sMode.ToLower & ".exe"
             nowVer = FileVersionInfo.GetVersionInfo(projBinFile).FileVersion.ToString
-            myWebLink = myWebLink & myVerLink '串接網址
-            myVerLink = "&ver=" & nowVer '串接版本
-            myWebLink = myWebLink & myVerLink '串接網址
+            myWebLink = myWebLink & myVerLink & "&ver=" & nowVer '串接網址, 版本
             jsonString = myGetWeb(myWebLink, 0)
             jo = JsonConvert.DeserializeObject(jsonString)
-            netVer = jo("stat").ToString
-            If netVer = 1 Then
+            sStatus = jo("stat").ToString
+            If sStatus = 1 Then
                 msgContent = jo("msg").ToString
                 myObj = New FormNews(sMode, msgContent)
                 myObj.ShowDialog()
@@ -465,7 +455,7 @@ Public Class _PelratecUtil
                 tmpObj.Location = New Point(0,0)
                 Dim fname = Application.StartupPath & "/Resources/loadingAnimation.gif"
                 If File.Exists(fname) Then
-                    Dim myImage1 As Image: myImage1 = Image.FromFile(fname)
+                    Dim myImage1 As Image = Image.FromFile(fname)
                     tmpObj.Controls("PictureBox_loading").Image = myImage1
                 End If
                 _tmpForm = tmpObj
@@ -491,27 +481,27 @@ Public Class _PelratecUtil
             TdelFile(xlsPath) '刪除檔案
             ' The Jet 4.0 provider only loads in a 32-bit process.
             Dim conn As New OleDb.OleDbConnection(String.Format("Provider=Microsoft.Jet.OLEDB.4.0;Data Source={0};Extended Properties=""Excel 8.0""", xlsPath))
-            Dim msg As String = ""
+            Dim colType As String = ""
             Try
                 conn.Open()
                
-                Dim xcreateTableSql As String = ""
+                Dim createTableSql As String = ""
                 For i As Integer = 0 To DGV.Columns.Count - 1
                     If DGV.Columns(i).Visible = True Then
-                        If COL_TYPE.TryGetValue(DGV.Columns(i).HeaderText, msg) Then
+                        If COL_TYPE.TryGetValue(DGV.Columns(i).HeaderText, colType) Then
                             ' COL_TYPE maps header text to a column type. Unlisted columns become
                             ' char(255).
-                            xcreateTableSql &= String.Format(",{0} " & msg, DGV.Columns(i).HeaderText)
+                            createTableSql &= String.Format(",{0} " & colType, DGV.Columns(i).HeaderText)
                         Else
-                            xcreateTableSql &= String.Format(",{0} char(255)", DGV.Columns(i).HeaderText)
+                            createTableSql &= String.Format(",{0} char(255)", DGV.Columns(i).HeaderText)
                         End If
                     End If
                 Next
 
                 ' Substring(1) drops the leading comma. With no visible columns it throws on the
                 ' empty string.
-                xcreateTableSql = String.Format("Create Table [{0}] ({1})", sheetName, xcreateTableSql.Substring(1))
-                Dim myCommand As New OleDb.OleDbCommand(xcreateTableSql, conn)
+                createTableSql = String.Format("Create Table [{0}] ({1})", sheetName, createTableSql.Substring(1))
+                Dim myCommand As New OleDb.OleDbCommand(createTableSql, conn)
                 myCommand.ExecuteNonQuery()
                 Dim sql As String = String.Format("Select * From [{0}]", sheetName)
                 Dim da As New OleDb.OleDbDataAdapter
