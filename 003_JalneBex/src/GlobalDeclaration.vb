@@ -12,7 +12,6 @@ Public Module Module1
         Dim CallerSF = Environment.StackTrace.Split(vbLf)
         Dim iCnt As Integer
         Dim sCallStr As Object
-        Dim oEnv As New Dictionary(Of String, Object)
         Dim oEnvArr() As Object
 
         Console.WriteLine("呼叫處:" & CallerSF(3))
@@ -26,7 +25,7 @@ Public Module Module1
             sCallStr = sCallStr & ("{" & iCnt & "},")
         Next
 
-        sCallStr = Mid(CStr(sCallStr), 1, Math.Max(Len(sCallStr) - 1, 0))
+        sCallStr = Mid(sCallStr, 1, Math.Max(Len(sCallStr) - 1, 0))
         Console.WriteLine(sCallStr, oEnvArr)
         Return ""
     End Function

@@ -8,24 +8,22 @@ Public Class IniClass
     'APIs---------------------------------------------------------------------------------------------------------------------------------------
     Public LANGDATA As New Dictionary(Of String, String) '語系資料
     Private lReturnLen As UInt32
-    Private nSize As UInt32 = Convert.ToUInt32(512)
+    Private nSize As UInt32 = 512
     Private sinifilename As String
     Public Sub New(ByVal IniFile)
         sinifilename = IniFile
     End Sub
 
     Public Function GetIniValue(ByVal sSection As String, ByVal sKey As String)
-        Dim res As Object
         Dim s As New System.Text.StringBuilder(512)
         lReturnLen = GetPrivateProfileString(sSection, sKey, "", s, nSize, sinifilename)
-        res = s.ToString()
-        Return res
+        Return s.ToString()
     End Function
 
     Public Function MdiIniValue(ByVal sSection As String, ByVal sKey As String, ByVal sValue As String)
         Dim s As New System.Text.StringBuilder(512)
 
-        s = s.Append(sValue)
+        s.Append(sValue)
         lReturnLen = WritePrivateProfileString(sSection, sKey, s, sinifilename)
 
         Return ""
@@ -36,10 +34,10 @@ Public Class IniClass
         Dim fStr = My.Computer.FileSystem.ReadAllText(langFile)
         Dim ss2 As Object
         LANGDATA = New Dictionary(Of String, String)
-        For Each fLine As String In Split(fStr, Chr(13) & Chr(10))
+        For Each fLine As String In Split(fStr, vbCrLf)
             ss2 = Split(Trim(fLine), ":=")
             If ss2.length > 1 Then
-                LANGDATA(ss2(0)) = Replace(ss2(1), "\n", Chr(13) & Chr(10))
+                LANGDATA(ss2(0)) = Replace(ss2(1), "\n", vbCrLf)
             End If
         Next
         Return LANGDATA

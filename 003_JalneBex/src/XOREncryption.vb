@@ -57,15 +57,9 @@ Public Class XOREncryption
         '返回解碼後的strsource
         Dim asccc As Long
         Dim chars As String
-        '運算後晶片值
-        Dim CardKey As Single
-        '鑰匙
-        Dim sectorsecNow As Integer
         '讀取時要加密的東西
         Dim LenStr As Integer, timeCnt As Integer
 
-        CardKey = 0
-        sectorsecNow = 0
         StringEnDeCodecn = ""
 
         LenStr = Len(strSource)
