@@ -44,7 +44,7 @@ Public Class Form_goods
         Me.MdiParent = main_win
         Me.WindowState = FormWindowState.Maximized
 
-        SetComboBoxHoues("", "", "init")
+        SetComboBoxHouse("", "", "init")
         SetComboBoxIO("", "", 0, "init", "")
         SetCust("", "", "init")
 
@@ -109,18 +109,12 @@ Public Class Form_goods
 
         DataGridView_goods.Columns("as_date").Width = 500
         '
-        Dim sql As String 'sql
-
-        Dim Sch_d
         'search condition
 
         Dim Sch_he_sn = 0
         Dim Sch_ct_name = 0
 
-        Dim sdate
-        Dim edate
         Dim first
-        Dim last
         '
         Me.Text = _LANGDATA("GOODS_MENU")
         Me.GroupBox_goods.Text = _LANGDATA("GOODS_MENU")
@@ -129,7 +123,7 @@ Public Class Form_goods
         Me.Button_add.Text = _LANGDATA("ADD")
         Me.Button_mdi.Text = _LANGDATA("EDIT")
         Me.Button_sch.Text = _LANGDATA("SEARCH")
-        SetComboBoxHoues(ComboBox_he_sn, Sch_he_sn, "set_spc")
+        SetComboBoxHouse(ComboBox_he_sn, Sch_he_sn, "set_spc")
         SetCust(ComboBox_ct_sn, Sch_ct_name, "set_spc")
 
         Dim _DataFromat = _MyConfig.get_config("DataFromat", "")
@@ -158,28 +152,15 @@ Public Class Form_goods
         Dim now_n = list_PageRec
         Dim total_rec_str
         Dim total_rec
-        Dim where As String
         Dim n As Integer
         Dim spage
-        Dim sln
         Dim sql 'sql
-
-        Dim Sch_d
-        'search condition
-        Dim sch_m_sdate
-        Dim sch_m_date
-        Dim sch_m_edate
-        Dim Sch_type
-        Dim Sch_ctName
 
         'create new dataset
         Dim now_ds As New DataSet()
 
-        Dim First_date
         Dim S_tab_and_lj
         Dim s_where
-        Dim i
-        Dim columns
         Dim sum_all
 
         spage = " "
@@ -287,7 +268,7 @@ Public Class Form_goods
     End Sub
     Public Function my_DataBindingComplete(ByVal DGVobj) As Object
         Dim i
-        Dim str
+        Dim dgvRow
         Dim rows
         Dim rowv
         Dim DGV
@@ -302,12 +283,12 @@ Public Class Form_goods
             ' This cast needs the grid to be bound to a DataTable, as update_list does. A house
             ' serial of 0 or less leaves the house cell empty.
             rowv = CType(DGV(i).DataBoundItem, DataRowView)
-            str = DGV(i)
+            dgvRow = DGV(i)
             ' Cells 0 and 1 are the he_name and io_str columns that Form_goods_load adds before
             ' the first binding. Bound columns come after them, so reordering those two Add calls
             ' breaks this fill.
             If Val(rowv("he_sn")) > 0 Then
-                str.Cells(0).Value = _HeData(rowv("he_sn"))
+                dgvRow.Cells(0).Value = _HeData(rowv("he_sn"))
             End If
             S_I = Val(rowv("as_type"))
             S_C = Val(rowv("ca_sn"))
@@ -319,7 +300,7 @@ Public Class Form_goods
             Catch ex As Exception
                 tmpS_C_T = "No Data"
             End Try
-            str.Cells(1).Value = S_N & " / " & tmpS_C_T
+            dgvRow.Cells(1).Value = S_N & " / " & tmpS_C_T
         Next
         Return ""
     End Function
@@ -367,15 +348,13 @@ Public Class Form_goods
     End Sub
 
     Private Sub Button_sch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_sch.Click
-        Set_SEACH(0)
+        Set_SEARCH(0)
     End Sub
 
-    Private Function Set_SEACH(ByVal mode) As Object
-        Dim Now_type
+    Private Function Set_SEARCH(ByVal mode) As Object
         Dim str_sch = ""
         Dim S_sdate
         Dim S_edate
-        Dim S_type
         S_sdate = DateTimePicker_sdate.Text
         S_edate = DateTimePicker_edate.Text
         ' The picker text, formatted with DataFromat, goes into the SQL unchanged. That format
@@ -442,7 +421,7 @@ Public Class Form_goods
 
     End Sub
 
-    Private Sub DateTimePicker1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker_edate.ValueChanged
+    Private Sub DateTimePicker_edate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker_edate.ValueChanged
 
     End Sub
 #Region "匯出，列印"

@@ -7,7 +7,6 @@ Public Class Form_goods_mdi
 
     '===========================
     Private Sub Form_goods_mdi_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim new_FindForm As New Point    '宣告變數為point型態
         Dim new_x, new_y, cs_sn, he_sn
 
         '定位子視窗到指定位置
@@ -59,7 +58,7 @@ Public Class Form_goods_mdi
         RadioButton_i.Text = IOdata(1)
         RadioButton_o.Text = IOdata(0)
 
-        Module_other.SetComboBoxHoues(ComboBox_he_sn, he_sn, "")
+        Module_other.SetComboBoxHouse(ComboBox_he_sn, he_sn, "")
         '設定下拉選單的內容
         Module_other.SetComboBoxIO(ComboBox_i, CaSn, 1, "", RadioButton_i)
         Module_other.SetComboBoxIO(ComboBox_o, CaSn, 0, "", RadioButton_o)
@@ -121,7 +120,7 @@ Public Class Form_goods_mdi
 
 
         Dim sqSet As String
-        Dim near_sn As Integer ''定義變數
+        Dim now_Page As Integer ''定義變數
         sqSet = "he_sn=" & house_nbr & ""
         sqSet &= ",as_type=" & items_sn & " "
         sqSet &= ",ca_sn=" & idType & " "
@@ -137,17 +136,17 @@ Public Class Form_goods_mdi
             qSQL = qSQL & String.Format(" {0},{1},{2},{3},{4}", house_nbr, items_sn, idType, ct_nbr, as_date)
             qSQL = qSQL & String.Format(",{0},{1}", money_nbr, as_ps)
             qSQL = qSQL & ")"
-            near_sn = 1
+            now_Page = 1
         Else 'update用'
             qSQL = "UPDATE " & now_tab & " SET "
             qSQL = qSQL & sqSet
             qSQL = qSQL & " WHERE as_sn=trim('" & as_sn & "')"
-            near_sn = Form_goods.now_Page
+            now_Page = Form_goods.now_Page
         End If
-        Dim sqlResult = objSQL.query_SQL(qSQL, "", MsgBoxResult.No)
+        objSQL.query_SQL(qSQL, "", MsgBoxResult.No)
 
         '更新完資料後返回這頁於grid_view顯示數值'
-        Form_goods.update_list(near_sn, Form_goods.MySubWhere)
+        Form_goods.update_list(now_Page, Form_goods.MySubWhere)
 
         Me.Close()
     End Sub

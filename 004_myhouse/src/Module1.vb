@@ -99,7 +99,6 @@ Public Function SetGcmSel(ByVal A1Obj, ByVal DefData, ByVal mode)
         Next
         Return ""
     End If
-    i = 0
     DefIndex = 0
     Acount = GcmData.count
     A1Obj.Items.clear
@@ -127,7 +126,7 @@ Public Function SetGcmSel(ByVal A1Obj, ByVal DefData, ByVal mode)
 
 End Function
 Public Function SetGcs(ByVal A1Obj2, ByVal SelectKey, ByVal DefData, ByVal mode)
-    Dim vv, sn, sql, objdata, tmpdata, i, ii, acount
+    Dim vv, sn, sql, objdata, tmpdata, i, DefIndex, acount
     Dim dic_sub
     ' The cache is built from GcmData, so SetGcmSel "init" must run before this.
     If GcsData.Count = 0 Or mode = "init" Then
@@ -145,13 +144,12 @@ Public Function SetGcs(ByVal A1Obj2, ByVal SelectKey, ByVal DefData, ByVal mode)
         Next
     end if
     Try
-        dic_sub = (GcsData(SelectKey))
+        dic_sub = GcsData(SelectKey)
     Catch ex As Exception
         ' An unknown SelectKey gives an empty list instead of an error.
         dic_sub = New Dictionary(Of String, String)()
     End Try
-    i = 0
-    ii=0
+    DefIndex = 0
     A1Obj2.Items.clear
     If mode = "set_spc" Then
         A1Obj2.Items.Add(New MyChkbItem(0, ""))
@@ -162,23 +160,23 @@ Public Function SetGcs(ByVal A1Obj2, ByVal SelectKey, ByVal DefData, ByVal mode)
         For Each vv In dic_sub
             A1Obj2.Items.Add(New MyChkbItem(vv.key, vv.value))
             If DefData = vv.key Then
-                ii = i
+                DefIndex = i
             End If
             i += 1
         Next
     End If
     Try
-        A1Obj2.SelectedIndex = ii
+        A1Obj2.SelectedIndex = DefIndex
     Catch ex As Exception
     End Try
     A1Obj2.DropDownStyle = ComboBoxStyle.DropDownList
     Return ""
 
 End Function
-Public Function num_KeyPress(KeyPressEventArgs, ByVal TarObj)
+Public Function num_KeyPress(e, ByVal TarObj)
     Dim vpos, vLen As Integer
     Dim keyAsc, Ret
-    keyAsc = Asc(KeyPressEventArgs.get_KeyChar)
+    keyAsc = Asc(e.KeyChar)
     ' A return of True rejects the key. Digits 48-57 are allowed, along with '.' (46), backspace
     ' (8), Enter (13) and '-' (45).
     If keyAsc > 57 Or (keyAsc < 48 And keyAsc <> 46 And keyAsc <> 8 And keyAsc <> 13 And keyAsc <> 45) Then
@@ -219,7 +217,7 @@ Public Function GetLangInfo(ByVal langFile)
     Dim fStr = My.Computer.FileSystem.ReadAllText(langFile)
     Dim i, j, ss2 As Object, ss As String()
     ' Lines are split on CRLF only. A line is kept only when it contains "key:=value".
-    ss = Split(fStr, Chr(13) & Chr(10))
+    ss = Split(fStr, vbCrLf)
     j = ss.Length
     For i = 0 To j - 1
         fStr = Trim(ss(i))
@@ -227,7 +225,7 @@ Public Function GetLangInfo(ByVal langFile)
         If ss2.length > 1 Then
             ' Only the text between the first and second ":=" is kept. A literal \n becomes CRLF.
             ' A repeated key, or loading a second file, throws on Add.
-            _LANGDATA.Add(ss2(0), Replace(ss2(1), "\n", Chr(13) & Chr(10)))
+            _LANGDATA.Add(ss2(0), Replace(ss2(1), "\n", vbCrLf))
         End If
 
     Next
@@ -237,7 +235,6 @@ Public Function GetLangInfo(ByVal langFile)
 End Function
 Public Function Tdebug_show(ByVal ParamArray list() As Object)
     Dim par
-    Dim par_dic As New Dictionary(Of String, Object)
     Dim par_array(list.length) As Object, i As Integer
     par = ""
     For i = 0 To list.length - 1
@@ -261,15 +258,13 @@ End Function
 Public Function MyDraw(ByVal obj As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
     Dim Bo As System.Drawing.Bitmap
     Dim boundRECT As System.Drawing.RectangleF = New System.Drawing.RectangleF(CSng(obj.Location.X), CSng(obj.Location.Y), CSng(obj.Width), CSng(obj.Height))
-    Dim pp, ppb
-    pp = boundRECT
+    Dim ppb
     ppb = obj.Bounds()
     e.Graphics.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.High
     e.Graphics.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
     ' Panels and group boxes are copied as bitmaps at the control's position within its parent.
     If TypeOf (obj) Is System.Windows.Forms.Panel Then
-        Dim panel As New System.Windows.Forms.Panel
-        panel = CType(obj, System.Windows.Forms.Panel)
+        Dim panel As System.Windows.Forms.Panel = CType(obj, System.Windows.Forms.Panel)
         Bo = New Bitmap(panel.Width, panel.Height)
         panel.DrawToBitmap(Bo, New System.Drawing.Rectangle(0, 0, panel.Width, panel.Height))
         ' Mono's DrawToBitmap leaves out a container's children, so each is drawn in its place.
@@ -284,8 +279,7 @@ Public Function MyDraw(ByVal obj As Object, ByVal e As System.Drawing.Printing.P
         e.Graphics.DrawImage(Bo, ppb.left, ppb.top)
         Bo.Dispose()
     ElseIf TypeOf (obj) Is System.Windows.Forms.GroupBox Then
-        Dim group As New System.Windows.Forms.GroupBox
-        group = CType(obj, System.Windows.Forms.GroupBox)
+        Dim group As System.Windows.Forms.GroupBox = CType(obj, System.Windows.Forms.GroupBox)
         Bo = New Bitmap(group.Width, group.Height)
         obj.DrawToBitmap(Bo, New System.Drawing.Rectangle(0, 0, group.Width, group.Height))
         e.Graphics.DrawImage(Bo, ppb.left, ppb.top)
@@ -293,13 +287,12 @@ Public Function MyDraw(ByVal obj As Object, ByVal e As System.Drawing.Printing.P
     Else
         ' Any other control is drawn as text only, and it must expose TextAlign or the late-bound
         ' call fails.
-        Dim strFormat As New System.Drawing.StringFormat, aa
+        Dim strFormat As New System.Drawing.StringFormat
         Dim br As New System.Drawing.SolidBrush(obj.ForeColor)
 
-        aa = obj.Location.x
         If obj.TextAlign = System.Drawing.ContentAlignment.MiddleCenter Then
             strFormat.Alignment = System.Drawing.StringAlignment.Center
-            e.Graphics.DrawString(obj.Text, obj.Font, br, pp, strFormat)
+            e.Graphics.DrawString(obj.Text, obj.Font, br, boundRECT, strFormat)
         ElseIf obj.TextAlign = System.Drawing.ContentAlignment.MiddleRight Then
             strFormat.Alignment = System.Drawing.StringAlignment.Far
             e.Graphics.DrawString(obj.Text, obj.Font, br, ppb, strFormat)

@@ -74,7 +74,7 @@ Module Module_other
     End Function
 
     '設定屋號
-    Public Function SetComboBoxHoues(ByVal A1Obj2 As Object, ByVal DefData As Object, ByVal mode As Object)
+    Public Function SetComboBoxHouse(ByVal A1Obj2 As Object, ByVal DefData As Object, ByVal mode As Object)
         '讀變數
         If _HeData.Count = 0 OrElse mode = "init" Then
             Dim sql As Object = "SELECT * FROM house ORDER BY he_idx "
