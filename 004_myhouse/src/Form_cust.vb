@@ -74,7 +74,7 @@ Public Class Form_cust
         Dim myds As New DataSet
 
         '改變下頁上頁總頁數
-        mySQL = "" : mySQL = "SELECT count(*) FROM " + Me.now_tab + Me.now_Where
+        mySQL = "SELECT count(*) FROM " + Me.now_tab + Me.now_Where
         Me.now_Total_Rec = objSQL.query_SQL(mySQL, "one", MsgBoxResult.No)
         ' Round the page count up: 45 records at 20 per page give 2.25, so 3 pages; 40 records
         ' give exactly 2; 0 records still count as 1 page.

@@ -1,4 +1,4 @@
-Imports JalneBex.LibJalneBex
+Imports JalneBex
 
 ''' <summary>
 ''' Dialog that adds or edits one customer row. Form_cust.mdi_mode picks the mode, and on success
@@ -196,7 +196,7 @@ Public Class Form_cust_mdi
 
         ' Only a result of 0 refreshes the list and closes the form. Otherwise the dialog stays
         ' open with the user's input, for example after the duplicate-ID message shown for 1062.
-        ret_code = objSQL.my_SQLHandling(ret, 1062, _LANGDATA.Item("ID") + _LANGDATA.Item("HASEXISTED"))    '重複資料
+        ret_code = objSQL.my_SQLHandling(ret, SQL_DUPLICATE, _LANGDATA.Item("ID") + _LANGDATA.Item("HASEXISTED"))    '重複資料
 
         If ret_code = 0 Then
             Form_cust.update_list(act_page)

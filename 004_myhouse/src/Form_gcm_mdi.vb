@@ -122,7 +122,7 @@ Public Class Form_gcm_mdi
 
         Tdebug_show(sqls)
         Dim _qstr = objSQL.query_SQL(sqls, "", vbYes)
-        Dim ree = objSQL.my_SQLHandling(_qstr, CInt(1062), name_str & _LANGDATA.Item("HASEXISTED"))
+        Dim ree = objSQL.my_SQLHandling(_qstr, SQL_DUPLICATE, name_str & _LANGDATA.Item("HASEXISTED"))
         ' Only a result of 0 refreshes the list and closes the dialog; otherwise the input stays
         ' in place.
         If ree = 0 Then

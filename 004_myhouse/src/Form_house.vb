@@ -72,7 +72,6 @@ Public Class Form_house
         Dim dsTmp As New System.Data.DataSet
         Dim pageRec = list_PageRec, LimitS As Integer
         '總頁數
-        strtmp = ""
         ' now_Where is appended directly and must begin with a space; the count and the page query
         ' share it so totals match the rows shown.
         strtmp = "SELECT count(*) FROM " + now_tab + now_Where
@@ -109,7 +108,7 @@ Public Class Form_house
 
         ' Edit is hidden when the table has no rows.
         If now_Total_Rec = 0 Then
-            Button_mdi.Visible = Not (True)
+            Button_mdi.Visible = False
         Else
             Button_mdi.Visible = True
         End If

@@ -122,18 +122,18 @@ Public Class Form_house_mdi
         Dim sql As String
         ' This SET list is used only by UPDATE. The INSERT below names the same columns, so keep
         ' the two in step.
-        Dim insstr As String = "he_idx=" & oXidx & " "
-        insstr &= ",he_name=" & oXname & " "
-        insstr &= ",he_add_a1=" & oXadd1 & " "
-        insstr &= ",he_add_a2=" & oXadd2 & " "
-        insstr &= ",he_add_str=" & oXaddss & " "
-        insstr &= ",he_pattern=" & oXpattern & " "
-        insstr &= ",he_appliance=" & oXappliance & " "
-        insstr &= ",he_letting=" & oXletting & " "
-        insstr &= ",he_foregift=" & oXForeGift & " "
-        insstr &= ",ct_sn=" & oXct_sn & " "
+        Dim set_str As String = "he_idx=" & oXidx & " "
+        set_str &= ",he_name=" & oXname & " "
+        set_str &= ",he_add_a1=" & oXadd1 & " "
+        set_str &= ",he_add_a2=" & oXadd2 & " "
+        set_str &= ",he_add_str=" & oXaddss & " "
+        set_str &= ",he_pattern=" & oXpattern & " "
+        set_str &= ",he_appliance=" & oXappliance & " "
+        set_str &= ",he_letting=" & oXletting & " "
+        set_str &= ",he_foregift=" & oXForeGift & " "
+        set_str &= ",ct_sn=" & oXct_sn & " "
 
-        insstr &= ",he_note=" & oXnote & " "
+        set_str &= ",he_note=" & oXnote & " "
 
         Dim now_Page As Integer
         ' he_sn is 0 only for a new record, so it decides INSERT versus UPDATE. A new row sends
@@ -149,7 +149,7 @@ Public Class Form_house_mdi
         Else
 
             sql = "UPDATE " & now_tab & " SET "
-            sql &= insstr
+            sql &= set_str
             sql &= " WHERE he_sn=trim('" & he_sn & "')"
 
 
@@ -159,7 +159,7 @@ Public Class Form_house_mdi
         Dim result = objSQL.query_SQL(sql, "", MsgBoxResult.Yes)
         ' Error 1062 is shown as "ID already exists". Any non-zero result leaves the form open
         ' with the input intact.
-        Dim errMsg = objSQL.my_SQLHandling(result, 1062, _LANGDATA("ID") & _LANGDATA("HASEXISTED"))
+        Dim errMsg = objSQL.my_SQLHandling(result, SQL_DUPLICATE, _LANGDATA("ID") & _LANGDATA("HASEXISTED"))
         If errMsg = 0 Then
 
 
