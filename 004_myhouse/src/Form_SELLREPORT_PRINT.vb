@@ -22,10 +22,6 @@ Public Class Form_SELLREPORT_PRINT
         Height = 700
 
 
-        Dim tmpCellStyle As Object
-        tmpCellStyle = DataGridViewContentAlignment.MiddleRight
-
-
         Panel_center.Width = 600
         Panel_center.Height = 1000
         Panel_center.Location = New Point((Me.Size.Width - Panel_center.Width) / 2, Panel_center.Location.Y)

@@ -15,32 +15,32 @@ Public Class Form_config
     ''' </summary>
     Private Sub Button_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_save.Click
 
-        Dim a1
+        Dim fieldText
 
-        a1 = Trim(TextBox_db_host.Text)
+        fieldText = Trim(TextBox_db_host.Text)
         ' Whitespace-only input also counts as blank here.
-        If a1 <> "" Then
-            oIniInfo.MdiIniValue("VER", "HI", PelratecUtil.my_cod64V3(a1, ""))
+        If fieldText <> "" Then
+            oIniInfo.MdiIniValue("VER", "HI", PelratecUtil.my_cod64V3(fieldText, ""))
         End If
 
-        a1 = Trim(TextBox_db_port.Text)
-        If a1 <> "" Then
-            oIniInfo.MdiIniValue("VER", "HP", PelratecUtil.my_cod64V3(a1, ""))
+        fieldText = Trim(TextBox_db_port.Text)
+        If fieldText <> "" Then
+            oIniInfo.MdiIniValue("VER", "HP", PelratecUtil.my_cod64V3(fieldText, ""))
         End If
 
-        a1 = Trim(TextBox_db_name.Text)
-        If a1 <> "" Then
-            oIniInfo.MdiIniValue("VER", "HD", PelratecUtil.my_cod64V3(a1, ""))
+        fieldText = Trim(TextBox_db_name.Text)
+        If fieldText <> "" Then
+            oIniInfo.MdiIniValue("VER", "HD", PelratecUtil.my_cod64V3(fieldText, ""))
         End If
 
-        a1 = Trim(TextBox_db_id.Text)
-        If a1 <> "" Then
-            oIniInfo.MdiIniValue("VER", "UI", PelratecUtil.my_cod64V3(a1, ""))
+        fieldText = Trim(TextBox_db_id.Text)
+        If fieldText <> "" Then
+            oIniInfo.MdiIniValue("VER", "UI", PelratecUtil.my_cod64V3(fieldText, ""))
         End If
 
-        a1 = Trim(TextBox_db_pwd.Text)
-        If a1 <> "" Then
-            oIniInfo.MdiIniValue("VER", "UP", PelratecUtil.my_cod64V3(a1, ""))
+        fieldText = Trim(TextBox_db_pwd.Text)
+        If fieldText <> "" Then
+            oIniInfo.MdiIniValue("VER", "UP", PelratecUtil.my_cod64V3(fieldText, ""))
         End If
 
 

@@ -65,13 +65,13 @@ Public Class Form_goods_cat_main
         Dim temp_sql As Object = ""
         temp_sql = "SELECT count(*) FROM " & now_tab & now_Where
         now_Total_Rec = objSQL.query_SQL(temp_sql, "one", MsgBoxResult.No)
-        Dim temp_NuiPage = now_Total_Rec / PageRec
+        Dim temp_NumPage = now_Total_Rec / PageRec
         ' Rounds up: 50 records at 24 per page gives 3 pages, 48 gives 2, and an empty table still
         ' counts as 1 page.
-        If Int(temp_NuiPage) < temp_NuiPage Then
-            now_Total_Page = Int(temp_NuiPage) + 1
+        If Int(temp_NumPage) < temp_NumPage Then
+            now_Total_Page = Int(temp_NumPage) + 1
         Else
-            now_Total_Page = temp_NuiPage
+            now_Total_Page = temp_NumPage
             If now_Total_Page = 0 Then
                 now_Total_Page = 1
             End If

@@ -173,7 +173,7 @@ Public Class Form_member_mdi
             page_tmp = Form_member.now_Page
         End If
 
-        Dim total_tmp = objSQL.query_SQL(SQL1, "", MsgBoxResult.No)
+        objSQL.query_SQL(SQL1, "", MsgBoxResult.No)
 
 
         Form_member.update_list(page_tmp)
@@ -233,7 +233,7 @@ Public Class Form_member_mdi
     End Sub
 
     Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
-        '房屋資料
+        '收支資料
         Const pow_key = "goods"
 
         If CheckBox4.Checked = True Then
@@ -244,7 +244,7 @@ Public Class Form_member_mdi
     End Sub
 
     Private Sub CheckBox5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox5.CheckedChanged
-        '收支資料
+        '房屋資料
         Const pow_key = "house"
 
         If CheckBox5.Checked = True Then

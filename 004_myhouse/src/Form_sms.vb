@@ -67,8 +67,6 @@ Public Class Form_sms
         Me.DataGridView_member.Columns.Item("nl_target").Width = ct
         ' The content column takes the remaining width after time (128) and target (90), less 43.
         Me.DataGridView_member.Columns.Item("nl_cont").Width = Me.DataGridView_member.Width - cw - 43
-        ct = Nothing
-        cw = Nothing
         '--顯示文字
         Label1.Text = _LANGDATA("MOB")
         Label2.Text = _LANGDATA("CONT")
@@ -143,7 +141,7 @@ Public Class Form_sms
         Dim SMS_ID = Trim(_MyConfig.get_config("SMS_ID", "cont1"))
         Dim SMS_PWD = Trim(PelratecUtil.my_cod64V3(_MyConfig.get_config("SMS_PWD", "cont1"), "decode"))
         ' An empty ID or decoded password opens the join screen and stops before any gateway call.
-        If Not SMS_ID.trim = "" AndAlso Not SMS_PWD.trim = "" Then : Else : main_win.show_join() : Exit Sub : End If
+        If SMS_ID.trim = "" OrElse SMS_PWD.trim = "" Then main_win.show_join() : Exit Sub
         Dim MYUB As String = "" : Dim nowtime
         If Me.RadioButton2.Checked Then
             '--檢查預定時間

@@ -30,7 +30,7 @@ Public Class Form_sys
     Private Sub Form_sys_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None 'FixedToolWindow
         Me.MdiParent = main_win
-        Me.WindowState = 2
+        Me.WindowState = FormWindowState.Maximized
 
         GroupBox_sys.Anchor = System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right Or System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom
         GroupBox_sys.Location = New Point((Me.Size.Width - GroupBox_sys.Width) / 2, (Me.Size.Height - GroupBox_sys.Height) / 2)
@@ -61,15 +61,15 @@ Public Class Form_sys
 
     End Sub
 
-    Private Sub Button_sys_save_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_sys_save.Click
+    Private Sub Button_sys_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_sys_save.Click
         Dim pp As Object
         Dim set_LANG As New Dictionary(Of String, String)
         Dim lang As Object
-        Dim ckip As Boolean = 1
+        Dim ckip As Boolean = True
         ' A blank account or password skips the service check, so the trimmed blank values are
         ' still saved.
         If TextBox_id.Text.Trim = "" OrElse TextBox_pwd.Text.Trim = "" Then
-            ckip = 0
+            ckip = False
         End If
         '###########################################################
         If ckip Then

@@ -10,12 +10,12 @@ Public Class ToExcel
         infoObj.Filter = "Excel 活頁簿 |*.xls"
         If (infoObj.ShowDialog() = DialogResult.OK) Then
             Dim arr = update_list(1)
-            CreateExecl(infoObj, arr)
+            CreateExcel(infoObj, arr)
             GC.Collect()
         End If
         Me.Close()
     End Sub
-    Public Function CreateExecl(ByVal infoObj As SaveFileDialog, ByVal DataArray As Array)
+    Public Function CreateExcel(ByVal infoObj As SaveFileDialog, ByVal DataArray As Array)
         Return ""
     End Function
     Public Function update_list(ByVal page)
@@ -55,17 +55,17 @@ Public Class ToExcel
         idx = 1
 
         Dim tmpData
-        Dim he_sn
+        Dim as_type
         Dim ca_sn
         Dim ca_name
         For Each row In rows
             tmpData = row.value
-            he_sn = tmpData("as_type")
+            as_type = tmpData("as_type")
             ca_sn = tmpData("ca_sn")
             tmpData("he_name") = _HeData(tmpData("he_sn"))
-            tmpData("io_str") = IOdata(he_sn) & " / "
+            tmpData("io_str") = IOdata(as_type) & " / "
             Try
-                If he_sn = 1 Then
+                If as_type = 1 Then
                     ca_name = _CaInData(ca_sn)
                 Else
                     ca_name = _CaOutData(ca_sn)
