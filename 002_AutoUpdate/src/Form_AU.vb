@@ -85,14 +85,14 @@ Public Class Form_AU
     Private Function runUpdFile()
         Dim FS As Object
         FS = CreateObject("Scripting.FileSystemObject")
-        Dim rFile As String = savePath & exeStr & "_" & webRs & ".zip"
+        Dim zipPath As String = savePath & exeStr & "_" & webRs & ".zip"
         If IO.Directory.Exists(savePath & exeStr) Then
             FS.DeleteFolder(savePath & exeStr)
         End If
         Try
             MyDelay(1000)
             Label_runing.Text = "解壓縮更新檔...."
-            Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(rFile)
+            Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(zipPath)
                 Dim ze As Ionic.Zip.ZipEntry
                 For Each ze In zip
                     ze.Extract(savePath, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
